@@ -24,16 +24,11 @@ Partial Public Class Form1
 
 
     '■最大数
-    Private Const ch_Jiki1_1_Shot1_1_MAX As Integer = 349
 
 #End Region
 
 #Region "敵１関連"
 
-    ''' <summary>
-    ''' Inclusive bound, so there are 57 enemies (0 to 56).
-    ''' </summary>
-    Private Const ch_Teki1_1_MAX As Integer = 56
     '■現在座標
     '■ボンボンフラグ
 
