@@ -789,7 +789,7 @@ Partial Public Class Form1
     Private Sub ShotNo6ToolStripMenuItem_Click(
         sender As Object,
         e As EventArgs
-        )
+        ) Handles ShotNo6ToolStripMenuItem.Click
 
         If ShotNo6ToolStripMenuItem.Checked = True Then
             ch_Jiki1_1_Shot1_1_No = 6
@@ -813,7 +813,7 @@ Partial Public Class Form1
     Private Sub ShotNo7ToolStripMenuItem_Click(
         sender As Object,
         e As EventArgs
-        )
+        ) Handles ShotNo7ToolStripMenuItem.Click
 
         If ShotNo7ToolStripMenuItem.Checked = True Then
             ch_Jiki1_1_Shot1_1_No = 7
@@ -837,7 +837,7 @@ Partial Public Class Form1
     Private Sub ShotNo8ToolStripMenuItem_Click(
         sender As Object,
         e As EventArgs
-        )
+        ) Handles ShotNo8ToolStripMenuItem.Click
 
         If ShotNo8ToolStripMenuItem.Checked = True Then
             ch_Jiki1_1_Shot1_1_No = 8
@@ -861,7 +861,7 @@ Partial Public Class Form1
     Private Sub ShotNo9ToolStripMenuItem_Click(
         sender As Object,
         e As EventArgs
-        )
+        ) Handles ShotNo9ToolStripMenuItem.Click
 
         If ShotNo9ToolStripMenuItem.Checked = True Then
             ch_Jiki1_1_Shot1_1_No = 9
@@ -885,7 +885,7 @@ Partial Public Class Form1
     Private Sub ShotNo10ToolStripMenuItem_Click(
         sender As Object,
         e As EventArgs
-        )
+        ) Handles ShotNo10ToolStripMenuItem.Click
 
         If ShotNo10ToolStripMenuItem.Checked = True Then
             ch_Jiki1_1_Shot1_1_No = 10
@@ -909,7 +909,7 @@ Partial Public Class Form1
     Private Sub ShotNo11ToolStripMenuItem_Click(
         sender As Object,
         e As EventArgs
-        )
+        ) Handles ShotNo11ToolStripMenuItem.Click
 
         If ShotNo11ToolStripMenuItem.Checked = True Then
             ch_Jiki1_1_Shot1_1_No = 11
@@ -938,7 +938,7 @@ Partial Public Class Form1
     Private Sub VersionNoToolStripMenuItem_Click(
         sender As Object,
         e As EventArgs
-        )
+        ) Handles VersionNoToolStripMenuItem.Click
 
         ' Show is modeless, so it returns at once and Timer1 keeps ticking while the version
         ' window is open.
@@ -953,7 +953,7 @@ Partial Public Class Form1
     Private Sub TitleBarOnToolStripMenuItem_Click(
         sender As Object,
         e As EventArgs
-        )
+        ) Handles TitleBarOnToolStripMenuItem.Click
 
         If TitleBarOnToolStripMenuItem.Checked = True Then
             Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.Sizable
@@ -972,7 +972,7 @@ Partial Public Class Form1
     Private Sub TitleBarOffToolStripMenuItem_Click(
         sender As Object,
         e As EventArgs
-    )
+    ) Handles TitleBarOffToolStripMenuItem.Click
 
         ' As with the On item, nothing changes if the item reads unchecked, yet the On item is
         ' still cleared.
@@ -991,7 +991,7 @@ Partial Public Class Form1
     Private Sub StopToolStripMenuItem_Click(
         sender As Object,
         e As EventArgs
-    )
+    ) Handles StopToolStripMenuItem.Click
 
         If StopToolStripMenuItem.Checked = True Then
             Timer1.Enabled = False
@@ -1012,7 +1012,7 @@ Partial Public Class Form1
     Private Sub ScoreToolStripMenuItem_Click(
         sender As Object,
         e As EventArgs
-        )
+        ) Handles ScoreToolStripMenuItem.Click
 
         If ScoreToolStripMenuItem.Checked = True Then
             m_Score_On = 1

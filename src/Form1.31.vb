@@ -2,7 +2,7 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub JikiSuuGageToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub JikiSuuGageToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles JikiSuuGageToolStripMenuItem.Click
 
         If JikiSuuGageToolStripMenuItem.Checked Then
             m_Jiki_Suu_Gage_On = 1
@@ -14,7 +14,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub CircleLineGageToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub CircleLineGageToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CircleLineGageToolStripMenuItem.Click
 
         If CircleLineGageToolStripMenuItem.Checked Then
             m_Gage_On = 1
@@ -26,7 +26,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub MutekiModeToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub MutekiModeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MutekiModeToolStripMenuItem.Click
 
         If MutekiModeToolStripMenuItem.Checked Then
             m_Muteki_On = 1
@@ -38,7 +38,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub StaffRollKazarigataToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub StaffRollKazarigataToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles StaffRollKazarigataToolStripMenuItem.Click
 
         If StaffRollKazarigataToolStripMenuItem.Checked Then
             m_Kz_Staff_Roll_On = 1
@@ -50,7 +50,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub MousePlayOnToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub MousePlayOnToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MousePlayOnToolStripMenuItem.Click
 
         If MousePlayOnToolStripMenuItem.Checked Then
             m_Mouse_Play_On = 1
@@ -62,7 +62,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub MousePlayOffToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub MousePlayOffToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MousePlayOffToolStripMenuItem.Click
 
         If MousePlayOffToolStripMenuItem.Checked Then
             m_Mouse_Play_On = 0

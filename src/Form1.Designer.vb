@@ -1933,6 +1933,7 @@ Partial Class Form1
         ' 
         ' JikiSuu1ToolStripMenuItem
         ' 
+        JikiSuu1ToolStripMenuItem.CheckOnClick = True
         JikiSuu1ToolStripMenuItem.Name = "JikiSuu1ToolStripMenuItem"
         JikiSuu1ToolStripMenuItem.Size = New Size(168, 26)
         JikiSuu1ToolStripMenuItem.Text = "Jiki Suu 1"
