@@ -172,6 +172,7 @@ Partial Public Class Form1
         MoveTeki1_1(ch_Teki1_1_MAX)
         MoveTeki1_1_Bakuhatuen1_1_0()
         MoveItem1_1()
+        If m_Score > m_HiScore Then m_HiScore = m_Score
         Play_Sound_Bgm1_1_1()
         ' The repaint is requested only after every draw and move for this tick has run.
         Refresh()
