@@ -50,4 +50,8 @@ Friend Module Drive
         Return GetType(Form1).GetField(name, Members).GetValue(f)
     End Function
 
+    Sub SetField(f As Form1, name As String, value As Object)
+        GetType(Form1).GetField(name, Members).SetValue(f, value)
+    End Sub
+
 End Module
