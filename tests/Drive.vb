@@ -55,3 +55,23 @@ Friend Module Drive
     End Sub
 
 End Module
+
+''' <summary>
+''' A test class whose tests each get a Form1 of their own, shown, and closed after the test.
+''' </summary>
+Public MustInherit Class ShownForm1
+    Implements IDisposable
+
+    Protected ReadOnly f As Form1 = Open()
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not f.IsDisposed Then f.Close()
+    End Sub
+
+    ''' <summary>Starts the stage by Enter and ticks until the ship is under the player's control.</summary>
+    Protected Sub StartStage()
+        Press(f, Keys.Enter)
+        Tick(f, 62)
+    End Sub
+
+End Class

@@ -2,19 +2,7 @@
 ''' One short test for each job in shared/JOBS.md, on a shown Form1 driven through its events.
 ''' </summary>
 Public Class JobTests
-    Implements IDisposable
-
-    Private ReadOnly f As Form1 = Open()
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        If Not f.IsDisposed Then f.Close()
-    End Sub
-
-    ''' <summary>Starts the stage by Enter and ticks until the ship is under the player's control.</summary>
-    Private Sub StartStage()
-        Press(f, Keys.Enter)
-        Tick(f, 62)
-    End Sub
+    Inherits ShownForm1
 
     ''' <summary>Fires from just before the first enemies come in until one of them is destroyed.</summary>
     Private Sub PlayUntilAnEnemyIsDestroyed()

@@ -3,12 +3,13 @@
 ''' the lives, game-over and ship bounds kept by MoveJiki1_1 and DisplayGameOver1_1_1.
 ''' </summary>
 Public Class RuleTests
-    Implements IDisposable
+    Inherits ShownForm1
 
-    Private ReadOnly f As Form1 = Open()
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        If Not f.IsDisposed Then f.Close()
+    ''' <summary>Starts the stage with this many lives and an enemy bullet hitting the ship.</summary>
+    Private Sub HitTheShip(lives As Integer)
+        StartStage()
+        f.m_Jiki_Suu = lives
+        SetField(f, "ch_Jiki1_1_BonBon", 1)
     End Sub
 
     <Fact>
@@ -63,10 +64,7 @@ Public Class RuleTests
 
     <Fact>
     Sub AHitTakesOneLife21TicksLaterButNotWhileMuteki()
-        Press(f, Keys.Enter)
-        Tick(f, 62)
-        f.m_Jiki_Suu = 2
-        SetField(f, "ch_Jiki1_1_BonBon", 1)
+        HitTheShip(2)
         Tick(f, 20)
         Assert.Equal(2, f.m_Jiki_Suu)
         Tick(f)
@@ -82,10 +80,7 @@ Public Class RuleTests
 
     <Fact>
     Sub TheLastLifeEndsInGameOverAndTheGameGoesOnWithTenLives()
-        Press(f, Keys.Enter)
-        Tick(f, 62)
-        f.m_Jiki_Suu = 1
-        SetField(f, "ch_Jiki1_1_BonBon", 1)
+        HitTheShip(1)
         Tick(f, 21)
         Assert.Equal(0, f.m_Jiki_Suu)
         Assert.Equal(2, CInt(Field(f, "ch_Jiki1_1_Active")))
@@ -97,8 +92,7 @@ Public Class RuleTests
 
     <Fact>
     Sub TheShipStaysInsideTheScreenWhileSteered()
-        Press(f, Keys.Enter)
-        Tick(f, 62)
+        StartStage()
         Press(f, Keys.Right)
         Press(f, Keys.Down)
         Tick(f, 50)
