@@ -71,6 +71,7 @@ Partial Public Class Form1
     ''' cover earlier ones, so each flame is drawn before the part it comes out of.
     ''' </summary>
     Private Sub DisplayTeki1_1_Fbs56_No1(ByVal CanvasWork As Bitmap, ByVal ti1_1 As Integer)
+        Using gCanvas As Graphics = Graphics.FromImage(CanvasWork)
         Dim gfpb As Graphics
         Dim imgMatrix0 As New System.Drawing.Drawing2D.Matrix
         ' The arm pivots on its left edge, 39 below its top. This copy turns by +Rtk1_2 and the
@@ -82,11 +83,13 @@ Partial Public Class Form1
         ' gives zero.
         gfpb.DrawImage(PicZak1_Robo01_Bkf00.Image, ch_Teki1_1_Px(ti1_1) - 204 + 328 + 305, ch_Teki1_1_Py(ti1_1) - 109 + 95 + 41, 170 - 17 * ch_Teki1_1_BkfCnt1_1(ti1_1), 34)
         gfpb.DrawImage(PicZak1_Robo01.Image, ch_Teki1_1_Px(ti1_1) - 204 + 328, ch_Teki1_1_Py(ti1_1) - 109 + 95, 328, 148)
+        gfpb.Dispose()
+        imgMatrix0.Dispose()
         ' The body is drawn between the two arms, so the first arm sits behind it and the second
         ' in front.
-        Graphics.FromImage(CanvasWork).DrawImage(PicZak1_Robo00.Image, ch_Teki1_1_Px(ti1_1) - 204, ch_Teki1_1_Py(ti1_1) - 109, 438, 248)
+        gCanvas.DrawImage(PicZak1_Robo00.Image, ch_Teki1_1_Px(ti1_1) - 204, ch_Teki1_1_Py(ti1_1) - 109, 438, 248)
         '==========================================================================================================================        
-        Graphics.FromImage(CanvasWork).DrawImage(PicFbs0_4.Image, ch_Teki1_1_Px(ti1_1) - 204 - 118, ch_Teki1_1_Py(ti1_1) - 109 + 117, 240, 86)
+        gCanvas.DrawImage(PicFbs0_4.Image, ch_Teki1_1_Px(ti1_1) - 204 - 118, ch_Teki1_1_Py(ti1_1) - 109 + 117, 240, 86)
         '--
         Dim gfpb2 As Graphics
         Dim imgMatrix2 As New System.Drawing.Drawing2D.Matrix
@@ -95,6 +98,8 @@ Partial Public Class Form1
         gfpb2.Transform = imgMatrix2
         gfpb2.DrawImage(PicZak1_Robo01_Bkf00.Image, ch_Teki1_1_Px(ti1_1) - 204 + 328 + 305, ch_Teki1_1_Py(ti1_1) - 109 + 95 + 41, 170 - 17 * ch_Teki1_1_BkfCnt1_1(ti1_1), 34)
         gfpb2.DrawImage(PicZak1_Robo01.Image, ch_Teki1_1_Px(ti1_1) - 204 + 328, ch_Teki1_1_Py(ti1_1) - 109 + 95, 328, 148)
+        gfpb2.Dispose()
+        imgMatrix2.Dispose()
         '--
         Dim gfpb0 As Graphics
         Dim imgMatrix1 As New System.Drawing.Drawing2D.Matrix
@@ -105,17 +110,21 @@ Partial Public Class Form1
         gfpb0 = Graphics.FromImage(CanvasWork)
         gfpb0.Transform = imgMatrix1
         gfpb0.DrawImage(PicFbs0_3_Bkf00.Image, (ch_Teki1_1_Px(ti1_1) - 204) - 32 + (6 * ch_Teki1_1_Rt1_3(ti1_1)) + 567, (ch_Teki1_1_Py(ti1_1) - 109) + 206 + (-3 * ch_Teki1_1_Rt1_10(ti1_1)) + 115, 210 - 21 * ch_Teki1_1_BkfCnt1_1(ti1_1), 26)
+        gfpb0.Dispose()
+        imgMatrix1.Dispose()
         Dim gfpb0_3 As Graphics
         Dim imgMatrix1_3 As New System.Drawing.Drawing2D.Matrix
         imgMatrix1_3.RotateAt(-16, New Point((ch_Teki1_1_Px(ti1_1) - 204) - 32 + (6 * ch_Teki1_1_Rt1_3(ti1_1)) + 567, (ch_Teki1_1_Py(ti1_1) - 109) + 206 + (-3 * ch_Teki1_1_Rt1_10(ti1_1)) + 115 + 13))
         gfpb0_3 = Graphics.FromImage(CanvasWork)
         gfpb0_3.Transform = imgMatrix1_3
         gfpb0_3.DrawImage(PicFbs0_3_Bkf00.Image, (ch_Teki1_1_Px(ti1_1) - 204) - 32 + (6 * ch_Teki1_1_Rt1_3(ti1_1)) + 567, (ch_Teki1_1_Py(ti1_1) - 109) + 206 + (-3 * ch_Teki1_1_Rt1_10(ti1_1)) + 115, 210 - 21 * ch_Teki1_1_BkfCnt1_1(ti1_1), 26)
+        gfpb0_3.Dispose()
+        imgMatrix1_3.Dispose()
         '--
-        Graphics.FromImage(CanvasWork).DrawImage(PicFbs0_3_Bkf00.Image, (ch_Teki1_1_Px(ti1_1) - 204) - 32 + (6 * ch_Teki1_1_Rt1_3(ti1_1)) + 567, (ch_Teki1_1_Py(ti1_1) - 109) + 206 + (-3 * ch_Teki1_1_Rt1_10(ti1_1)) + 115, 210 - 21 * ch_Teki1_1_BkfCnt1_1(ti1_1), 26)
+        gCanvas.DrawImage(PicFbs0_3_Bkf00.Image, (ch_Teki1_1_Px(ti1_1) - 204) - 32 + (6 * ch_Teki1_1_Rt1_3(ti1_1)) + 567, (ch_Teki1_1_Py(ti1_1) - 109) + 206 + (-3 * ch_Teki1_1_Rt1_10(ti1_1)) + 115, 210 - 21 * ch_Teki1_1_BkfCnt1_1(ti1_1), 26)
         ' The leg moves 6 per Rt1_3 step in X and 3 up per Rt1_10 step, while the other limb parts
         ' move down.
-        Graphics.FromImage(CanvasWork).DrawImage(PicFbs0_3.Image, (ch_Teki1_1_Px(ti1_1) - 204) - 32 + (6 * ch_Teki1_1_Rt1_3(ti1_1)), (ch_Teki1_1_Py(ti1_1) - 109) + 206 + (-3 * ch_Teki1_1_Rt1_10(ti1_1)), 600, 300)
+        gCanvas.DrawImage(PicFbs0_3.Image, (ch_Teki1_1_Px(ti1_1) - 204) - 32 + (6 * ch_Teki1_1_Rt1_3(ti1_1)), (ch_Teki1_1_Py(ti1_1) - 109) + 206 + (-3 * ch_Teki1_1_Rt1_10(ti1_1)), 600, 300)
         '--
         Dim gfpb2_1 As Graphics
         Dim imgMatrix2_1 As New System.Drawing.Drawing2D.Matrix
@@ -124,19 +133,24 @@ Partial Public Class Form1
         gfpb2_1 = Graphics.FromImage(CanvasWork)
         gfpb2_1.Transform = imgMatrix2_1
         gfpb2_1.DrawImage(PicFbs0_1_Bkf00.Image, (ch_Teki1_1_Px(ti1_1) - 204) + ((-308) + 365) + (-4 * ch_Teki1_1_Rt1_2(ti1_1)) + 374, (ch_Teki1_1_Py(ti1_1) - 109) + ((-101) + (-90)) + ((3 * ch_Teki1_1_Rt1_10(ti1_1)) + 118), 190 - 19 * ch_Teki1_1_BkfCnt1_1(ti1_1), 20)
+        gfpb2_1.Dispose()
+        imgMatrix2_1.Dispose()
         Dim gfpb2_3 As Graphics
         Dim imgMatrix2_3 As New System.Drawing.Drawing2D.Matrix
         imgMatrix2_3.RotateAt(-16, New Point((ch_Teki1_1_Px(ti1_1) - 204) + ((-308) + 365) + (-4 * ch_Teki1_1_Rt1_2(ti1_1)) + 374, (ch_Teki1_1_Py(ti1_1) - 109) + ((-101) + (-90)) + ((3 * ch_Teki1_1_Rt1_10(ti1_1)) + 118 + 10)))
         gfpb2_3 = Graphics.FromImage(CanvasWork)
         gfpb2_3.Transform = imgMatrix2_3
         gfpb2_3.DrawImage(PicFbs0_1_Bkf00.Image, (ch_Teki1_1_Px(ti1_1) - 204) + ((-308) + 365) + (-4 * ch_Teki1_1_Rt1_2(ti1_1)) + 374, (ch_Teki1_1_Py(ti1_1) - 109) + ((-101) + (-90)) + ((3 * ch_Teki1_1_Rt1_10(ti1_1)) + 118), 190 - 19 * ch_Teki1_1_BkfCnt1_1(ti1_1), 20)
+        gfpb2_3.Dispose()
+        imgMatrix2_3.Dispose()
         '--
-        Graphics.FromImage(CanvasWork).DrawImage(PicFbs0_1_Bkf00.Image, (ch_Teki1_1_Px(ti1_1) - 204) + ((-308) + 365) + (-4 * ch_Teki1_1_Rt1_2(ti1_1)) + 374, (ch_Teki1_1_Py(ti1_1) - 109) + ((-101) + (-90)) + ((3 * ch_Teki1_1_Rt1_10(ti1_1)) + 118), 190 - 19 * ch_Teki1_1_BkfCnt1_1(ti1_1), 20)
-        Graphics.FromImage(CanvasWork).DrawImage(PicFbs0_1.Image, (ch_Teki1_1_Px(ti1_1) - 204) + ((-308) + 365) + (-4 * ch_Teki1_1_Rt1_2(ti1_1)), (ch_Teki1_1_Py(ti1_1) - 109) + ((-101) + (-90)) + ((3 * ch_Teki1_1_Rt1_10(ti1_1))), 400, 214)
+        gCanvas.DrawImage(PicFbs0_1_Bkf00.Image, (ch_Teki1_1_Px(ti1_1) - 204) + ((-308) + 365) + (-4 * ch_Teki1_1_Rt1_2(ti1_1)) + 374, (ch_Teki1_1_Py(ti1_1) - 109) + ((-101) + (-90)) + ((3 * ch_Teki1_1_Rt1_10(ti1_1)) + 118), 190 - 19 * ch_Teki1_1_BkfCnt1_1(ti1_1), 20)
+        gCanvas.DrawImage(PicFbs0_1.Image, (ch_Teki1_1_Px(ti1_1) - 204) + ((-308) + 365) + (-4 * ch_Teki1_1_Rt1_2(ti1_1)), (ch_Teki1_1_Py(ti1_1) - 109) + ((-101) + (-90)) + ((3 * ch_Teki1_1_Rt1_10(ti1_1))), 400, 214)
         '--
-        Graphics.FromImage(CanvasWork).DrawImage(PicFbs0_0.Image, (ch_Teki1_1_Px(ti1_1) - 204) + (-308) + (-6 * ch_Teki1_1_Rt1_2(ti1_1)), (ch_Teki1_1_Py(ti1_1) - 109) + ((-101)) + ((4 * ch_Teki1_1_Rt1_10(ti1_1))), 650, 214)
+        gCanvas.DrawImage(PicFbs0_0.Image, (ch_Teki1_1_Px(ti1_1) - 204) + (-308) + (-6 * ch_Teki1_1_Rt1_2(ti1_1)), (ch_Teki1_1_Py(ti1_1) - 109) + ((-101)) + ((4 * ch_Teki1_1_Rt1_10(ti1_1))), 650, 214)
         '--
-        Graphics.FromImage(CanvasWork).DrawImage(PicFbs0_2.Image, (ch_Teki1_1_Px(ti1_1) - 204) + (-308) + (-141) + (-6 * ch_Teki1_1_Rt1_2(ti1_1)), (ch_Teki1_1_Py(ti1_1) - 109) + ((-101)) + (159) + (4 * ch_Teki1_1_Rt1_10(ti1_1)), 240, 86)
+        gCanvas.DrawImage(PicFbs0_2.Image, (ch_Teki1_1_Px(ti1_1) - 204) + (-308) + (-141) + (-6 * ch_Teki1_1_Rt1_2(ti1_1)), (ch_Teki1_1_Py(ti1_1) - 109) + ((-101)) + (159) + (4 * ch_Teki1_1_Rt1_10(ti1_1)), 240, 86)
+        End Using
     End Sub
     '**************************************************************    
 
