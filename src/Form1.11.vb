@@ -25,6 +25,7 @@ Partial Public Class Form1
                             Dim frm As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                             frm.Transform = KAITEN
                             frm.DrawImage(PicZak1.Image, ch_Teki1_1_Px(i) - 15, ch_Teki1_1_Py(i) - 10, 60, 50)
+                            frm.Dispose() : KAITEN.Dispose()
                         End If
                         'ヒゴメ①及び②
                         'ラジアン値を度に変換して書く
@@ -36,6 +37,7 @@ Partial Public Class Form1
                             Dim frm As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                             frm.Transform = KAITEN
                             frm.DrawImage(PicZak2.Image, ch_Teki1_1_Px(i) - 15, ch_Teki1_1_Py(i) - 10, 60, 50)
+                            frm.Dispose() : KAITEN.Dispose()
                         End If
                         If i >= 6 And i <= 8 Then
                             Dim KAITEN As New System.Drawing.Drawing2D.Matrix
@@ -43,6 +45,7 @@ Partial Public Class Form1
                             Dim frm As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                             frm.Transform = KAITEN
                             frm.DrawImage(PicZak2.Image, ch_Teki1_1_Px(i) - 15, ch_Teki1_1_Py(i) - 10, 60, 50)
+                            frm.Dispose() : KAITEN.Dispose()
                         End If
                         'ビ・グレムリン
                         If i >= 9 And i <= 13 Then
@@ -53,6 +56,7 @@ Partial Public Class Form1
                             Dim frm As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                             frm.Transform = KAITEN
                             frm.DrawImage(PicZak3.Image, ch_Teki1_1_Px(i) - 15, ch_Teki1_1_Py(i) - 10, 60, 50)
+                            frm.Dispose() : KAITEN.Dispose()
                         End If
                         'ハドランダ
                         If i >= 14 And i <= 18 Then
@@ -61,6 +65,7 @@ Partial Public Class Form1
                             Dim frm As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                             frm.Transform = KAITEN
                             frm.DrawImage(PicZak4.Image, ch_Teki1_1_Px(i) - 30, ch_Teki1_1_Py(i) - 20, 90, 70)
+                            frm.Dispose() : KAITEN.Dispose()
                         End If
                         '耳
                         If i >= 19 And i <= 22 Then
@@ -69,6 +74,7 @@ Partial Public Class Form1
                             Dim frm As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                             frm.Transform = KAITEN
                             frm.DrawImage(PicT_Zak1.Image, ch_Teki1_1_Px(i) - 185, ch_Teki1_1_Py(i) - 135, 400, 300)
+                            frm.Dispose() : KAITEN.Dispose()
                         End If
                         'ブルブル
                         If i >= 23 And i <= 32 Then
@@ -77,6 +83,7 @@ Partial Public Class Form1
                             Dim frm As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                             frm.Transform = KAITEN
                             frm.DrawImage(PicZak5.Image, ch_Teki1_1_Px(i) - 30, ch_Teki1_1_Py(i) - 20, 90, 70)
+                            frm.Dispose() : KAITEN.Dispose()
                         End If
                         'ヒゴメ３②
                         If i >= 33 And i <= 36 Then
@@ -85,6 +92,7 @@ Partial Public Class Form1
                             Dim frm As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                             frm.Transform = KAITEN
                             frm.DrawImage(PicZak6.Image, ch_Teki1_1_Px(i) - 25, ch_Teki1_1_Py(i) - 15, 80, 60)
+                            frm.Dispose() : KAITEN.Dispose()
                         End If
                         If i >= 37 And i <= 40 Then
                             Dim KAITEN As New System.Drawing.Drawing2D.Matrix
@@ -92,6 +100,7 @@ Partial Public Class Form1
                             Dim frm As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                             frm.Transform = KAITEN
                             frm.DrawImage(PicZak6.Image, ch_Teki1_1_Px(i) - 25, ch_Teki1_1_Py(i) - 15, 80, 60)
+                            frm.Dispose() : KAITEN.Dispose()
                         End If
                         ' Slot 41 is drawn from several layered images whose pieces slide apart.
                         If i = 41 Then
@@ -122,15 +131,18 @@ Partial Public Class Form1
                             frmx2.DrawImage(PicT_Zak3_1.Image, New Rectangle(New Point(ch_Teki1_1_Px(i) - 185 - 235 - 6 * ch_Teki1_1_Rt1_3(i) + 6 * ch_Teki1_1_Rt1_6(i), ch_Teki1_1_Py(i) - 285 + 300), New Size(400, 300)), New Rectangle(New Point(0, 300), New Size(400, 300)), GraphicsUnit.Pixel)
                             Dim frmx0 As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                             frmx0.DrawImage(PicT_Zak3_0.Image, ch_Teki1_1_Px(i) - 140, ch_Teki1_1_Py(i) - 77, 210, 184)
+                            frmxx1.Dispose() : frmxx2.Dispose() : frmbkf.Dispose() : frm.Dispose() : frmx1.Dispose() : frmx2.Dispose() : frmx0.Dispose()
                         End If
                         'ラムダ１
                         If i = 42 Or i = 43 Then
                             Dim frm As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                             frm.DrawImage(PicZak7_p1.Image, ch_Teki1_1_Px(i) - 30, ch_Teki1_1_Py(i) - 15, 90, 60)
+                            frm.Dispose()
                         End If
                         If i = 44 Or i = 45 Then
                             Dim frm As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                             frm.DrawImage(PicZak7_p2.Image, ch_Teki1_1_Px(i) - 30, ch_Teki1_1_Py(i) - 15, 90, 60)
+                            frm.Dispose()
                         End If
                         'BOSS6-1
                         If i = 46 Then
@@ -156,6 +168,7 @@ Partial Public Class Form1
                             Dim frm3 As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                             ' The body is drawn after all the thrusters so it covers them.
                             frm3.DrawImage(PicBOSS1.Image, ch_Teki1_1_Px(i) - 185, ch_Teki1_1_Py(i) - 135, 400, 300)
+                            frmbkf.Dispose() : frm.Dispose() : KAITEN.Dispose() : frm2.Dispose() : KAITEN2.Dispose() : frmbkf2.Dispose() : frm3.Dispose()
                         End If
                         'ロボ１（Vバード）
                         If i >= 47 And i <= 49 Then
@@ -183,6 +196,7 @@ Partial Public Class Form1
                             frm3.DrawImage(PicZak1_Robo01_Bkf00.Image, ch_Teki1_1_Px(i) - 204 + 328 + 305, ch_Teki1_1_Py(i) - 109 + 95 + 41, 170 - 17 * ch_Teki1_1_BkfCnt1_1(i), 34)
                             'ロボットの腕
                             frm3.DrawImage(PicZak1_Robo01.Image, ch_Teki1_1_Px(i) - 204 + 328, ch_Teki1_1_Py(i) - 109 + 95, 328, 148)
+                            frm.Dispose() : KAITEN.Dispose() : frm2.Dispose() : frm3.Dispose() : KAITEN2.Dispose()
                         End If
                         'BOSS7-1
                         If i = ch_Teki1_1_MAX Then
@@ -286,22 +300,27 @@ Partial Public Class Form1
                                 ' Each size group takes an 80x80 cell from the sheet at x = 80,
                                 ' 160, 240 or 400 and scales it to 20, 40, 60 or 80 px.
                                 frmbakuhatu.DrawImage(PicZbak5b_y.Image, New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(i, j) - 10, ch_Teki1_1_Bakuhatuen1_1_0_y(i, j) - 10), New Size(20, 20)), New Rectangle(New Point(80, 0), New Size(80, 80)), GraphicsUnit.Pixel)
+                                frmbakuhatu.Dispose()
                             End If
                             If j >= 16 And j <= 31 Then
                                 Dim frmbakuhatu As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                                 frmbakuhatu.DrawImage(PicZbak5b_y.Image, New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(i, j) - 20, ch_Teki1_1_Bakuhatuen1_1_0_y(i, j) - 20), New Size(40, 40)), New Rectangle(New Point(160, 0), New Size(80, 80)), GraphicsUnit.Pixel)
+                                frmbakuhatu.Dispose()
                             End If
                             If j >= 32 And j <= 47 Then
                                 Dim frmbakuhatu As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                                 frmbakuhatu.DrawImage(PicZbak5b.Image, New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(i, j) - 30, ch_Teki1_1_Bakuhatuen1_1_0_y(i, j) - 30), New Size(60, 60)), New Rectangle(New Point(240, 0), New Size(80, 80)), GraphicsUnit.Pixel)
+                                frmbakuhatu.Dispose()
                             End If
                             If j >= 48 And j <= 55 Then
                                 Dim frmbakuhatu As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                                 frmbakuhatu.DrawImage(PicZbak5b_y.Image, New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(i, j) - 40, ch_Teki1_1_Bakuhatuen1_1_0_y(i, j) - 40), New Size(80, 80)), New Rectangle(New Point(400, 0), New Size(80, 80)), GraphicsUnit.Pixel)
+                                frmbakuhatu.Dispose()
                             End If
                             If j >= ch_Teki1_1_MAX And j <= ch_Teki1_1_Bakuhatuen1_1_0_MAX Then
                                 Dim frmbakuhatu As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                                 frmbakuhatu.DrawImage(PicZbak5b.Image, New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(i, j) - 40, ch_Teki1_1_Bakuhatuen1_1_0_y(i, j) - 40), New Size(80, 80)), New Rectangle(New Point(400, 0), New Size(80, 80)), GraphicsUnit.Pixel)
+                                frmbakuhatu.Dispose()
                             End If
                         End If
                         ' From count 12 to 22 each particle shrinks by k = count - 12 per frame.
@@ -313,22 +332,27 @@ Partial Public Class Form1
                             If j >= 0 And j <= 15 Then
                                 Dim frmbakuhatu As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                                 frmbakuhatu.DrawImage(PicZbak5b_y.Image, New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(i, j) - 10 + (ch_Teki1_1_BonBon_Cnt(i) - 12), ch_Teki1_1_Bakuhatuen1_1_0_y(i, j) - 10 + (ch_Teki1_1_BonBon_Cnt(i) - 12)), New Size(20 - (2 * (ch_Teki1_1_BonBon_Cnt(i) - 12)), 20 - (2 * (ch_Teki1_1_BonBon_Cnt(i) - 12)))), New Rectangle(New Point(80, 0), New Size(80, 80)), GraphicsUnit.Pixel)
+                                frmbakuhatu.Dispose()
                             End If
                             If j >= 16 And j <= 31 Then
                                 Dim frmbakuhatu As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                                 frmbakuhatu.DrawImage(PicZbak5b_y.Image, New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(i, j) - 20 + (2 * (ch_Teki1_1_BonBon_Cnt(i) - 12)), ch_Teki1_1_Bakuhatuen1_1_0_y(i, j) - 20 + (2 * (ch_Teki1_1_BonBon_Cnt(i) - 12))), New Size(40 - (4 * (ch_Teki1_1_BonBon_Cnt(i) - 12)), 40 - (4 * (ch_Teki1_1_BonBon_Cnt(i) - 12)))), New Rectangle(New Point(160, 0), New Size(80, 80)), GraphicsUnit.Pixel)
+                                frmbakuhatu.Dispose()
                             End If
                             If j >= 32 And j <= 47 Then
                                 Dim frmbakuhatu As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                                 frmbakuhatu.DrawImage(PicZbak5b.Image, New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(i, j) - 30 + (3 * (ch_Teki1_1_BonBon_Cnt(i) - 12)), ch_Teki1_1_Bakuhatuen1_1_0_y(i, j) - 30 + (3 * (ch_Teki1_1_BonBon_Cnt(i) - 12))), New Size(60 - (6 * (ch_Teki1_1_BonBon_Cnt(i) - 12)), 60 - (6 * (ch_Teki1_1_BonBon_Cnt(i) - 12)))), New Rectangle(New Point(240, 0), New Size(80, 80)), GraphicsUnit.Pixel)
+                                frmbakuhatu.Dispose()
                             End If
                             If j >= 48 And j <= 55 Then
                                 Dim frmbakuhatu As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                                 frmbakuhatu.DrawImage(PicZbak5b_y.Image, New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(i, j) - 40 + (4 * (ch_Teki1_1_BonBon_Cnt(i) - 12)), ch_Teki1_1_Bakuhatuen1_1_0_y(i, j) - 40 + (4 * (ch_Teki1_1_BonBon_Cnt(i) - 12))), New Size(80 - (8 * (ch_Teki1_1_BonBon_Cnt(i) - 12)), 80 - (8 * (ch_Teki1_1_BonBon_Cnt(i) - 12)))), New Rectangle(New Point(400, 0), New Size(80, 80)), GraphicsUnit.Pixel)
+                                frmbakuhatu.Dispose()
                             End If
                             If j >= ch_Teki1_1_MAX And j <= ch_Teki1_1_Bakuhatuen1_1_0_MAX Then
                                 Dim frmbakuhatu As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                                 frmbakuhatu.DrawImage(PicZbak5b.Image, New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(i, j) - 40 + (4 * (ch_Teki1_1_BonBon_Cnt(i) - 12)), ch_Teki1_1_Bakuhatuen1_1_0_y(i, j) - 40 + (4 * (ch_Teki1_1_BonBon_Cnt(i) - 12))), New Size(80 - (8 * (ch_Teki1_1_BonBon_Cnt(i) - 12)), 80 - (8 * (ch_Teki1_1_BonBon_Cnt(i) - 12)))), New Rectangle(New Point(400, 0), New Size(80, 80)), GraphicsUnit.Pixel)
+                                frmbakuhatu.Dispose()
                             End If
                         End If
                     End If
