@@ -665,6 +665,8 @@ Partial Public Class Form1
                         If Kazu0 >= 0 And Kazu0 <= 2 Then
                             g.DrawImage(PicZak1_Val00.Image, New Rectangle(New Point((ch_Teki1_1_C_V1_Val0_0_0_x(Kazu0, Kazu1) - 15), (ch_Teki1_1_C_V1_Val0_0_0_y(Kazu0, Kazu1) - 13)), New Size(30, 26)), New Rectangle(New Point(0, 0), New Size(30, 26)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        Rot.Dispose()
                     End If
                     Kazu1 = Kazu1 + 1
                 End While
@@ -685,6 +687,8 @@ Partial Public Class Form1
                         If Kazu0 = 41 Then
                             g.DrawImage(PicT_Zak3_2_Val00.Image, New Rectangle(New Point((ch_Teki1_1_C_V1_Val0_0_0_x(Kazu0, Kazu1) - 20), (ch_Teki1_1_C_V1_Val0_0_0_y(Kazu0, Kazu1) - 7)), New Size(40, 14)), New Rectangle(New Point(0, 0), New Size(40, 14)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        Rot.Dispose()
                     End If
                     Kazu1 = Kazu1 + 1
                 End While
@@ -704,6 +708,8 @@ Partial Public Class Form1
                         If Kazu0 = ch_Teki1_1_MAX Then
                             g.DrawImage(PicFbs0_4_Val00.Image, New Rectangle(New Point((ch_Teki1_1_C_V1_Val0_0_0_x(Kazu0, Kazu1) - 30), (ch_Teki1_1_C_V1_Val0_0_0_y(Kazu0, Kazu1) - 31)), New Size(60, 62)), New Rectangle(New Point(0, 0), New Size(60, 62)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        Rot.Dispose()
                     End If
                     Kazu1 = Kazu1 + 1
                 End While
