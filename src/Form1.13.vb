@@ -136,6 +136,8 @@ Partial Public Class Form1
                                         New Rectangle(New Point(0, 0), New Size(58, 114)),
                                         GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        mat.Dispose()
                     End If
                 Next
             Next
@@ -329,6 +331,8 @@ Partial Public Class Form1
                                         New Rectangle(New Point(0, 0), New Size(58, 42)),
                                         GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        mat.Dispose()
                     End If
                 Next
             Next
@@ -511,6 +515,8 @@ Partial Public Class Form1
                                         New Rectangle(New Point(0, 0), New Size(190, 326)),
                                         GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        mat.Dispose()
                     End If
                 Next
             Next
