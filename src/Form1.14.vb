@@ -148,6 +148,8 @@ Partial Public Class Form1
                             ' image is centred on the bullet and turns about its own middle.
                             g.DrawImage(PicZak2_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_V3_Val0_0_0_x(i0, i1) - 8), CInt(ch_Teki1_1_V3_Val0_0_0_y(i0, i1) - 8)), New Size(16, 16)), New Rectangle(New Point(0, 0), New Size(16, 16)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        mtx1.Dispose()
 
                     End If
 
@@ -170,6 +172,8 @@ Partial Public Class Form1
                         If i0 >= 29 And i0 <= 32 Then
                             g.DrawImage(PicZak5_Val02.Image, New Rectangle(New Point(CInt(ch_Teki1_1_V3_Val0_0_0_x(i0, i1) - 10), CInt(ch_Teki1_1_V3_Val0_0_0_y(i0, i1) - 10)), New Size(20, 20)), New Rectangle(New Point(0, 0), New Size(20, 20)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        mtx2.Dispose()
 
                     End If
 
@@ -198,6 +202,8 @@ Partial Public Class Form1
                         If i0 >= 47 And i0 <= 49 Then
                             g.DrawImage(PicZak1_Robo00_Val03.Image, New Rectangle(New Point(CInt(ch_Teki1_1_V3_Val0_0_0_x(i0, i1) - 21), CInt(ch_Teki1_1_V3_Val0_0_0_y(i0, i1) - 6)), New Size(21 * 2, 6 * 2)), New Rectangle(New Point(0, 0), New Size(21 * 2, 6 * 2)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        mtx3.Dispose()
 
                     End If
 
@@ -216,6 +222,8 @@ Partial Public Class Form1
                         g = Graphics.FromImage(CanvasWork)
                         g.Transform = mtx4
                         g.DrawImage(PicFbs0_1_Val03.Image, New Rectangle(New Point(CInt(ch_Teki1_1_V3_Val0_0_0_x(i0, i1) - 26), CInt(ch_Teki1_1_V3_Val0_0_0_y(i0, i1) - 10)), New Size(26 * 2, 10 * 2)), New Rectangle(New Point(0, 0), New Size(26 * 2, 10 * 2)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        mtx4.Dispose()
 
                     End If
 
@@ -363,7 +371,7 @@ Partial Public Class Form1
             Kazu0 >= 23 And Kazu0 <= 32 Or _
             Kazu0 = 41 Or _
             Kazu0 = 46 Or _
-            Kazu0 _
+            Kazu0 = ch_Teki1_1_MAX _
             ) Then
 
 
