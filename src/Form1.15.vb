@@ -31,6 +31,8 @@ Partial Public Class Form1
                                     New Size(58, 20)) _
                                 , GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        rf.Dispose()
 
                     End If
 
@@ -59,6 +61,8 @@ Partial Public Class Form1
                                     New Size(44, 14)) _
                                 , GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        rf.Dispose()
                     End If
 
                 Next
@@ -84,6 +88,8 @@ Partial Public Class Form1
                           , New Rectangle(New Point(0, 0), _
                             New Size(ch_Teki1_1_MAX, 22)) _
                           , GraphicsUnit.Pixel)
+                        g.Dispose()
+                        rf.Dispose()
                     End If
                 Next
             Next
@@ -302,6 +308,8 @@ Partial Public Class Form1
                                     New Size(12, 12)) _
                                 , GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        rf.Dispose()
 
                     End If
 
