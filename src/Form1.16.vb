@@ -232,6 +232,8 @@ Partial Public Class Form1
                             ' so changing that enemy count also changes the drawn width.
                             gs.DrawImage(PicT_Zak3_1_Val01.Image, New Rectangle(New Point(CInt(ch_Teki1_1_V5_Val1_0_0_x(xx1, xx2) - 28), CInt(ch_Teki1_1_V5_Val1_0_0_y(xx1, xx2) - 9)), New System.Drawing.Size(ch_Teki1_1_MAX, 18)), New Rectangle(New Point(0, 0), New System.Drawing.Size(ch_Teki1_1_MAX, 18)), GraphicsUnit.Pixel)
                         End If
+                        gs.Dispose()
+                        m1.Dispose()
                     End If
                 Next xx2
             Next xx1
@@ -398,6 +400,8 @@ Partial Public Class Form1
                         gs.Transform = m1
                         ' The sprite is 38 by 12, centred on the shot by the -19, -6 offset.
                         gs.DrawImage(PicZak1_Robo00_Val01.Image, New Rectangle(New Point(CInt(ch_Teki1_1_V7_Val0_0_0_x(xx1, xx2) - 19), CInt(ch_Teki1_1_V7_Val0_0_0_y(xx1, xx2) - 6)), New System.Drawing.Size(38, 12)), New Rectangle(New Point(0, 0), New System.Drawing.Size(38, 12)), GraphicsUnit.Pixel)
+                        gs.Dispose()
+                        m1.Dispose()
                     End If
                 Next xx2
             Next xx1
