@@ -95,6 +95,8 @@ Partial Public Class Form1
 						' The 54x18 source cell is drawn with its top-left at x - 27, y - 9, which
 						' centres it on the point the rotation pivots on.
 						dstImageGraphics.DrawImage(Me.PicFbs0_2_Val00.Image, New Rectangle(New Point(ch_Teki1_1_V9_Val0_0_0_x(i, j) - 27, ch_Teki1_1_V9_Val0_0_0_y(i, j) - 9), New Size(54, 18)), New Rectangle(New Point(0, 0), New Size(54, 18)), GraphicsUnit.Pixel)
+						dstImageGraphics.Dispose()
+						AffinMatrix.Dispose()
 					End If
 				Next j
 			Next i
@@ -331,6 +333,8 @@ Partial Public Class Form1
 						' a 42x18 sprite centred with -21/-9. Other slots are moved but never
 						' drawn.
 						If i = 41 Then dstImageGraphics.DrawImage(Me.PicT_Zak3_3_Val00.Image, New Rectangle(New Point(ch_Teki1_1_V36_Val0_0_0_x(i, j) - 25, ch_Teki1_1_V36_Val0_0_0_y(i, j) - 11), New Size(50, 22)), New Rectangle(New Point(0, 0), New Size(50, 22)), GraphicsUnit.Pixel)
+						dstImageGraphics.Dispose()
+						AffinMatrix.Dispose()
 					End If
 				Next j
 			Next i
@@ -345,6 +349,8 @@ Partial Public Class Form1
 						
 						dstImageGraphics.Transform = AffinMatrix
 						If i = 46 Then dstImageGraphics.DrawImage(Me.PicBOSS1_Val07.Image, New Rectangle(New Point(ch_Teki1_1_V36_Val0_0_0_x(i, j) - 21, ch_Teki1_1_V36_Val0_0_0_y(i, j) - 9), New Size(42, 18)), New Rectangle(New Point(0, 0), New Size(42, 18)), GraphicsUnit.Pixel)
+						dstImageGraphics.Dispose()
+						AffinMatrix.Dispose()
 					End If
 				Next j
 			Next i
@@ -364,6 +370,8 @@ Partial Public Class Form1
 						
 						dstImageGraphics.Transform = AffinMatrix
 						If i = 41 Then dstImageGraphics.DrawImage(Me.PicT_Zak3_3_Val00.Image, New Rectangle(New Point(ch_Teki1_1_V36_Val0_0_1_x(i, j) - 25, ch_Teki1_1_V36_Val0_0_1_y(i, j) - 11), New Size(50, 22)), New Rectangle(New Point(0, 0), New Size(50, 22)), GraphicsUnit.Pixel)
+						dstImageGraphics.Dispose()
+						AffinMatrix.Dispose()
 					End If
 				Next j
 			Next i
@@ -378,6 +386,8 @@ Partial Public Class Form1
 						
 						dstImageGraphics.Transform = AffinMatrix
 						If i = 46 Then dstImageGraphics.DrawImage(Me.PicBOSS1_Val07.Image, New Rectangle(New Point(ch_Teki1_1_V36_Val0_0_1_x(i, j) - 21, ch_Teki1_1_V36_Val0_0_1_y(i, j) - 9), New Size(42, 18)), New Rectangle(New Point(0, 0), New Size(42, 18)), GraphicsUnit.Pixel)
+						dstImageGraphics.Dispose()
+						AffinMatrix.Dispose()
 					End If
 				Next j
 			Next i
