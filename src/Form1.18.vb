@@ -246,6 +246,8 @@ Partial Public Class Form1
                         ' which centres the sprite. Only the top-left 22 by 8 pixels of the image
                         ' are used.
                         If Kazu0 >= 9 And Kazu0 <= 13 Then gra.DrawImage(PicZak3_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_V18_108_En_C_Val0_0_0_x(Kazu0, Kazu1) - 11), CInt(ch_Teki1_1_V18_108_En_C_Val0_0_0_y(Kazu0, Kazu1) - 4)), New Size(22, 8)), New Rectangle(New Point(0, 0), New Size(22, 8)), GraphicsUnit.Pixel)
+                        gra.Dispose()
+                        mtx.Dispose()
                     End If
 
                 Next Kazu1
@@ -268,6 +270,8 @@ Partial Public Class Form1
                         ' width and half its height back from the bullet point.
                         If Kazu0 >= 23 And Kazu0 <= 32 Then gra.DrawImage(PicZak5_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_V18_108_En_C_Val0_0_0_x(Kazu0, Kazu1) - 20), CInt(ch_Teki1_1_V18_108_En_C_Val0_0_0_y(Kazu0, Kazu1) - 9)), New Size(40, 18)), New Rectangle(New Point(0, 0), New Size(40, 18)), GraphicsUnit.Pixel)
                         If Kazu0 >= 33 And Kazu0 <= 40 Then gra.DrawImage(PicZak6_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_V18_108_En_C_Val0_0_0_x(Kazu0, Kazu1) - 8), CInt(ch_Teki1_1_V18_108_En_C_Val0_0_0_y(Kazu0, Kazu1) - 8)), New Size(16, 16)), New Rectangle(New Point(0, 0), New Size(16, 16)), GraphicsUnit.Pixel)
+                        gra.Dispose()
+                        mtx.Dispose()
 
                     End If
 
@@ -289,6 +293,8 @@ Partial Public Class Form1
 
                         If Kazu0 = 46 Then gra.DrawImage(PicBOSS1_Val05.Image, New Rectangle(New Point(CInt(ch_Teki1_1_V18_108_En_C_Val0_0_0_x(Kazu0, Kazu1) - 24), CInt(ch_Teki1_1_V18_108_En_C_Val0_0_0_y(Kazu0, Kazu1) - 9)), New Size(48, 18)), New Rectangle(New Point(0, 0), New Size(48, 18)), GraphicsUnit.Pixel)
                         If Kazu0 >= 47 And Kazu0 <= 49 Then gra.DrawImage(PicZak1_Robo00_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_V18_108_En_C_Val0_0_0_x(Kazu0, Kazu1) - 25), CInt(ch_Teki1_1_V18_108_En_C_Val0_0_0_y(Kazu0, Kazu1) - 8)), New Size(50, 16)), New Rectangle(New Point(0, 0), New Size(50, 16)), GraphicsUnit.Pixel)
+                        gra.Dispose()
+                        mtx.Dispose()
 
                     End If
 
@@ -309,6 +315,8 @@ Partial Public Class Form1
                         Dim gra As Graphics = Graphics.FromImage(CanvasWork)
                         gra.Transform = mtx
                         gra.DrawImage(PicFbs0_2_Val02.Image, New Rectangle(New Point(CInt(ch_Teki1_1_V18_108_En_C_Val0_0_0_x(Kazu0, Kazu1) - 22), CInt(ch_Teki1_1_V18_108_En_C_Val0_0_0_y(Kazu0, Kazu1) - 7)), New Size(44, 14)), New Rectangle(New Point(0, 0), New Size(44, 14)), GraphicsUnit.Pixel)
+                        gra.Dispose()
+                        mtx.Dispose()
 
                     End If
 
