@@ -28,6 +28,8 @@ Partial Public Class Form1
                         ' the bullet's centre on the rotation pivot. Only row 41 is drawn here, so
                         ' the If always holds.
                         If (a = 41) Then g.DrawImage(PicT_Zak3_1_Val03.Image, New Rectangle(New Point(ch_Teki1_1_V18_108_En_U_Val0_0_0_x(a, b) - 23, ch_Teki1_1_V18_108_En_U_Val0_0_0_y(a, b) - 10), New Size(46, 20)), New Rectangle(New Point(0, 0), New Size(46, 20)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        rot.Dispose()
                     End If
                 Next
             Next
@@ -43,6 +45,8 @@ Partial Public Class Form1
                         ' The 48x20 sprite is offset by half its size (24, 10), so it stays
                         ' centred on the pivot.
                         g.DrawImage(PicFbs0_1_Val01.Image, New Rectangle(New Point(ch_Teki1_1_V18_108_En_U_Val0_0_0_x(a, b) - 24, ch_Teki1_1_V18_108_En_U_Val0_0_0_y(a, b) - 10), New Size(48, 20)), New Rectangle(New Point(0, 0), New Size(48, 20)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        rot.Dispose()
                     End If
                 Next
             Next
@@ -261,6 +265,8 @@ Partial Public Class Form1
                         g.Transform = rot
                         ' This sprite is 46x14, so the offset is 23, 7 to keep it centred.
                         g.DrawImage(PicFbs0_1_Val02.Image, New Rectangle(New Point(ch_Teki1_1_V18_108_En_U_Val1_0_0_x(a, b) - 23, ch_Teki1_1_V18_108_En_U_Val1_0_0_y(a, b) - 7), New Size(46, 14)), New Rectangle(New Point(0, 0), New Size(46, 14)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        rot.Dispose()
                     End If
                 Next
             Next
@@ -457,6 +463,8 @@ Partial Public Class Form1
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.Transform = rot
                         If (a = 41) Then g.DrawImage(PicT_Zak3_1_Val03.Image, New Rectangle(New Point(ch_Teki1_1_V18_108_En_D_Val0_0_0_x(a, b) - 23, ch_Teki1_1_V18_108_En_D_Val0_0_0_y(a, b) - 10), New Size(46, 20)), New Rectangle(New Point(0, 0), New Size(46, 20)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        rot.Dispose()
                     End If
                 Next
             Next
@@ -472,6 +480,8 @@ Partial Public Class Form1
                         g.Transform = rot
                         ' The 50x18 sprite is offset by 25, 9 so its centre sits on the pivot.
                         g.DrawImage(PicFbs0_4_Val01.Image, New Rectangle(New Point(ch_Teki1_1_V18_108_En_D_Val0_0_0_x(a, b) - 25, ch_Teki1_1_V18_108_En_D_Val0_0_0_y(a, b) - 9), New Size(50, 18)), New Rectangle(New Point(0, 0), New Size(50, 18)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        rot.Dispose()
                     End If
                 Next
             Next
