@@ -140,6 +140,8 @@ Partial Public Class Form1
                         ' The 48x18 sprite is centred on x, y by subtracting half its size.
                         ' Integer division keeps the offsets whole, at 24 and 9.
                         Cg.DrawImage(PicFbs0_3_Val01.Image, New Rectangle(New Point(ch_Teki1_1_V18_108_En_D_Val1_0_0_x(Kazu0, Kazu1) - (48 \ 2), ch_Teki1_1_V18_108_En_D_Val1_0_0_y(Kazu0, Kazu1) - (18 \ 2)), New Size(48, 18)), New Rectangle(New Point(0, 0), New Size(48, 18)), GraphicsUnit.Pixel)
+                        Cg.Dispose()
+                        m.Dispose()
                     End If
                 Next
             Next
@@ -278,6 +280,8 @@ Partial Public Class Form1
                         Cg.Transform = m
                         ' The 54x20 sprite is centred on x, y with offsets 27 and 10.
                         Cg.DrawImage(PicFbs0_3_Val02.Image, New Rectangle(New Point(ch_Teki1_1_V18_108_En_D_Val2_0_0_x(Kazu0, Kazu1) - (54 \ 2), ch_Teki1_1_V18_108_En_D_Val2_0_0_y(Kazu0, Kazu1) - (20 \ 2)), New Size(54, 20)), New Rectangle(New Point(0, 0), New Size(54, 20)), GraphicsUnit.Pixel)
+                        Cg.Dispose()
+                        m.Dispose()
                     End If
                 Next
             Next
