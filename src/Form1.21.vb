@@ -126,6 +126,8 @@ Partial Public Class Form1
 							' about.
 							g.DrawImage(PicT_Zak3_2_Val01.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_U_V1_Val0_0_0_x(Kazu0, Kazu1) - 31), CInt(ch_Teki1_1_Bw_U_V1_Val0_0_0_y(Kazu0, Kazu1) - 10)), New Size(62, 20)), New Rectangle(New Point(0, 0), New Size(62, 20)), GraphicsUnit.Pixel)
 						End If
+						g.Dispose()
+						pic_matrix.Dispose()
 					End If
 				Next 
 				
@@ -146,6 +148,8 @@ Partial Public Class Form1
 						If Kazu0 = 46 Then
 							g.DrawImage(PicBOSS1_Val02.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_U_V1_Val0_0_0_x(Kazu0, Kazu1) - 30), CInt(ch_Teki1_1_Bw_U_V1_Val0_0_0_y(Kazu0, Kazu1) - 13)), New Size(60, 26)), New Rectangle(New Point(0, 0), New Size(60, 26)), GraphicsUnit.Pixel)
 						End If
+						g.Dispose()
+						pic_matrix.Dispose()
 					End If
 				Next 
 				Kazu0 = Kazu0 + 1
@@ -336,6 +340,8 @@ Partial Public Class Form1
 						If Kazu0 = 41 Then
 							g.DrawImage(PicT_Zak3_2_Val02.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_x(Kazu0, Kazu1) - 28), CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_y(Kazu0, Kazu1) - 13)), New Size(ch_Teki1_1_MAX, 26)), New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 26)), GraphicsUnit.Pixel)
 						End If
+						g.Dispose()
+						pic_matrix.Dispose()
 					End If
 				Next 
 				
@@ -355,6 +361,8 @@ Partial Public Class Form1
 						If Kazu0 = 46 Then
 							g.DrawImage(PicBOSS1_Val03.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_x(Kazu0, Kazu1) - 28), CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_y(Kazu0, Kazu1) - 10)), New Size(ch_Teki1_1_MAX, 20)), New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 20)), GraphicsUnit.Pixel)
 						End If
+						g.Dispose()
+						pic_matrix.Dispose()
 					End If
 				Next 
 				
