@@ -94,6 +94,8 @@ Partial Public Class Form1
                             ' 26-high image is centred vertically on it.
                             gr.DrawImage(PicT_Zak3_3_Val01.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_U_V1_Val2_0_0_x(Gyo, ie) - 28), CInt(ch_Teki1_1_Bw_U_V1_Val2_0_0_y(Gyo, ie) - 13)), New Size(ch_Teki1_1_MAX, 26)), New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 26)), GraphicsUnit.Pixel)
                         End If
+                        gr.Dispose()
+                        matrix.Dispose()
                     End If
                 Next ie
             Next Gyo
@@ -268,6 +270,8 @@ Partial Public Class Form1
                             ' on the shot.
                             gr.DrawImage(PicT_Zak3_2_Val01.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(Gyo, ie) - 31), CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(Gyo, ie) - 10)), New Size(62, 20)), New Rectangle(New Point(0, 0), New Size(62, 20)), GraphicsUnit.Pixel)
                         End If
+                        gr.Dispose()
+                        matrix_.Dispose()
                     End If
                 Next ie
             Next Gyo
@@ -285,6 +289,8 @@ Partial Public Class Form1
                             ' the 22-high image is centred vertically.
                             gr.DrawImage(PicBOSS1_Val04.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(Gyo, ie - 0) - 28), CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(Gyo, ie) - 11)), New Size(ch_Teki1_1_MAX, 22)), New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 22)), GraphicsUnit.Pixel)
                         End If
+                        gr.Dispose()
+                        matrix_.Dispose()
                     End If
                 Next ie
             Next Gyo
@@ -433,6 +439,8 @@ Partial Public Class Form1
                         If (Gyo = 41) Then
                             gr.DrawImage(PicT_Zak3_2_Val02.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_D_V1_Val1_0_0_x(Gyo, ie) - 28), CInt(ch_Teki1_1_Bw_D_V1_Val1_0_0_y(Gyo, ie) - 13)), New Size(ch_Teki1_1_MAX, 26)), New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 26)), GraphicsUnit.Pixel)
                         End If
+                        gr.Dispose()
+                        matrix_.Dispose()
                     End If
                 Next ie
             Next Gyo
