@@ -142,6 +142,8 @@ Partial Public Class Form1
                             ' The offset of 13 centres the 26 pixel tall image on the bullet.
                             g.DrawImage(PicT_Zak3_3_Val01.Image, New Rectangle(New Point(ch_Teki1_1_Bw_D_V1_Val2_0_0_x(ia, ie1) - (28), ch_Teki1_1_Bw_D_V1_Val2_0_0_y(ia, ie1) - (13)), New Size(ch_Teki1_1_MAX, 26)), New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 26)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        mat.Dispose()
 
                     End If
                 Next
@@ -308,6 +310,8 @@ Partial Public Class Form1
                             ' its size.
                             g.DrawImage(PicZak1_Robo01_Val00.Image, New Rectangle(New Point(ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_x(ia, ie1) - (23), ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_y(ia, ie1) - (8)), New Size(46, 16)), New Rectangle(New Point(0, 0), New Size(46, 16)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        mat.Dispose()
                     End If
                 Next
             Next
@@ -320,6 +324,8 @@ Partial Public Class Form1
                         g.Transform = mat
                         ' The vertical offset of 8 centres this 16 pixel tall image.
                         g.DrawImage(PicZak1_Robo01_Val01.Image, New Rectangle(New Point(ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_x(ia, ie1) - (28), ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_y(ia, ie1) - (3 * 2 + 2)), New Size(ch_Teki1_1_MAX, 16)), New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 16)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        mat.Dispose()
                     End If
                 Next
             Next
