@@ -120,6 +120,8 @@ Partial Public Class Form1
                         If i >= 47 And i <= 49 Then
                             g.DrawImage(PicZak1_Robo01_Val00.Image, New System.Drawing.Rectangle(New Point(CInt(ch_Teki1_1_Bw_M_A_D_V1_Val0_0_0_x(i, j) - (23)), CInt(ch_Teki1_1_Bw_M_A_D_V1_Val0_0_0_y(i, j) - (8))), New Size(46, 16)), New System.Drawing.Rectangle(New Point(0, 0), New Size(46, 16)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        m.Dispose()
                     End If
                 Next
             Next
@@ -138,6 +140,8 @@ Partial Public Class Form1
                             ' centred the same way.
                             g.DrawImage(PicZak1_Robo01_Val01.Image, New System.Drawing.Rectangle(New Point(CInt(ch_Teki1_1_Bw_M_A_D_V1_Val0_0_0_x(i, j) - (30 - 2)), CInt(ch_Teki1_1_Bw_M_A_D_V1_Val0_0_0_y(i, j) - (8))), New Size(56, 16)), New System.Drawing.Rectangle(New Point(0, 0), New Size(56, 16)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        m.Dispose()
                     End If
                 Next
             Next
@@ -193,6 +197,7 @@ Partial Public Class Form1
                                     Dim g As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                                     g.DrawImage(PicBOSS1_LA00.Image, New System.Drawing.Rectangle(New Point(CInt(ch_Teki1_1_BLA_C_V1_Val0_0_0_x(i, j)), CInt(ch_Teki1_1_BLA_C_V1_Val0_0_0_y(i, j) - (16 * 1 + 24 * 1))), New Size(1200 * 1, 80 * 1)), New System.Drawing.Rectangle(New Point(CInt(0 * 1), CInt(80 * 1 * ch_Teki1_1_BLA_C_V1_Val0_0_0_acn(i, j))), New Size(1200 * 1, 80 * 1)), GraphicsUnit.Pixel)
                                     g.DrawImage(PicBOSS1_LA01.Image, New System.Drawing.Rectangle(New Point(CInt(ch_Teki1_1_BLA_C_V1_Val0_0_0_x(i, j)), CInt(ch_Teki1_1_BLA_C_V1_Val0_0_0_y(i, j) - (19 * 1 + 26 * 1))), New Size(1200 * 1, 90 * 1)), New System.Drawing.Rectangle(New Point(CInt(0 * 1), CInt(90 * 1 * ch_Teki1_1_BLA_C_V1_Val0_0_0_acn(i, j))), New Size(1200 * 1, 90 * 1)), GraphicsUnit.Pixel)
+                                    g.Dispose()
                                 End If
                                 If ch_Teki1_1_BonBon_Cnt(i) >= 0 + 3 And ch_Teki1_1_BonBon_Cnt(i) <= 22 Then
                                     Dim g As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
@@ -206,6 +211,7 @@ Partial Public Class Form1
                                     ' Same narrowing for the second layer, 4.5 per count: 90 high
                                     ' at count 3 and CInt(4.5) = 4 high at count 22.
                                     g.DrawImage(PicBOSS1_LA01.Image, New System.Drawing.Rectangle(New Point(CInt(ch_Teki1_1_BLA_C_V1_Val0_0_0_x(i, j)), CInt(ch_Teki1_1_BLA_C_V1_Val0_0_0_y(i, j) - (19 * 1 + 26 * 1))), New Size(1200 * 1, CInt(90 * 1 - 4.5 * 1 * (ch_Teki1_1_BonBon_Cnt(i) - 3)))), New System.Drawing.Rectangle(New Point(CInt(0 * 1), CInt(90 * 1 * ch_Teki1_1_BLA_C_V1_Val0_0_0_acn(i, j))), New Size(1200 * 1, 90 * 1)), GraphicsUnit.Pixel)
+                                    g.Dispose()
                                 End If
                             End If
                         End If
