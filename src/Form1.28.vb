@@ -23,6 +23,7 @@ Partial Public Class Form1
     Private Sub Draw_Gage1_1_1(ByVal CanvasWork As Bitmap)
         If m_GameTime >= 201 Then
             If m_Gage_On = 1 Then
+                Using GrGage As Graphics = Graphics.FromImage(CanvasWork)
                 If m_Jiki_No = 1 Then
 
                     Dim Plus_V1_Y As Integer
@@ -32,83 +33,102 @@ Partial Public Class Form1
                     PyCircle2 = New Pen(Color.Yellow, 2.0)
                     ' The circles share the centre (70, 80 + Plus_V1_Y), which is (70,100). The
                     ' needle below pivots there.
-                    Graphics.FromImage(CanvasWork).DrawEllipse(PyCircle2, 15, 25 + Plus_V1_Y, 110, 110)
-                    Graphics.FromImage(CanvasWork).DrawEllipse(PyCircle2, 20, 30 + Plus_V1_Y, 100, 100)
+                    GrGage.DrawEllipse(PyCircle2, 15, 25 + Plus_V1_Y, 110, 110)
+                    GrGage.DrawEllipse(PyCircle2, 20, 30 + Plus_V1_Y, 100, 100)
 
                     Dim PyCircle10 As System.Drawing.Pen
                     PyCircle10 = New Pen(Color.Yellow, 10.0)
-                    Graphics.FromImage(CanvasWork).DrawEllipse(PyCircle10, 30, 40 + Plus_V1_Y, 80, 80)
+                    GrGage.DrawEllipse(PyCircle10, 30, 40 + Plus_V1_Y, 80, 80)
+                    PyCircle10.Dispose()
 
                     ' The needle starts pointing up (270 degrees) and turns 18 degrees clockwise
                     ' per count, so 20 counts make one full turn. Example: a count of 5 points it
                     ' right, to (120,100).
-                    Graphics.FromImage(CanvasWork).DrawLine(PyCircle2, 70, 80 + Plus_V1_Y, CInt(70 + 50 * Math.Cos(3 * Math.PI / 2 + 18 * ch_Jiki1_1_BonBon_Cnt * Math.PI / 180)), CInt(80 + Plus_V1_Y + 50 * Math.Sin(3 * Math.PI / 2 + 18 * ch_Jiki1_1_BonBon_Cnt * Math.PI / 180)))
+                    GrGage.DrawLine(PyCircle2, 70, 80 + Plus_V1_Y, CInt(70 + 50 * Math.Cos(3 * Math.PI / 2 + 18 * ch_Jiki1_1_BonBon_Cnt * Math.PI / 180)), CInt(80 + Plus_V1_Y + 50 * Math.Sin(3 * Math.PI / 2 + 18 * ch_Jiki1_1_BonBon_Cnt * Math.PI / 180)))
+                    PyCircle2.Dispose()
 
                     Dim MyFont1 As System.Drawing.Font = New Font("Geneva", 12, FontStyle.Bold)
                     Dim Brs1 As System.Drawing.SolidBrush = New SolidBrush(Color.Yellow)
                     Dim Psn1 As System.Drawing.Point = New Point(130, 50 + Plus_V1_Y)
-                    Graphics.FromImage(CanvasWork).DrawString("JIKI LIFE", MyFont1, Brs1, Psn1)
+                    GrGage.DrawString("JIKI LIFE", MyFont1, Brs1, Psn1)
+                    MyFont1.Dispose()
+                    Brs1.Dispose()
 
                     Dim PyLine1 As System.Drawing.Pen
                     PyLine1 = New Pen(Color.DarkOrange, 16.0)
-                    Graphics.FromImage(CanvasWork).DrawLine(PyLine1, 130, 80 + Plus_V1_Y, 250, 80 + Plus_V1_Y)
+                    GrGage.DrawLine(PyLine1, 130, 80 + Plus_V1_Y, 250, 80 + Plus_V1_Y)
+                    PyLine1.Dispose()
 
 
                     Dim PyLine5 As System.Drawing.Pen
                     PyLine5 = New Pen(Color.Yellow, 16.0)
                     ' The yellow fill shrinks 1.5 px per count from the 250 end. Count 0 gives the
                     ' full 130..250 bar and count 20 ends it at 220.
-                    Graphics.FromImage(CanvasWork).DrawLine(PyLine5, 130, 80 + Plus_V1_Y, CInt(250 - 1.5 * ch_Jiki1_1_BonBon_Cnt), 80 + Plus_V1_Y)
+                    GrGage.DrawLine(PyLine5, 130, 80 + Plus_V1_Y, CInt(250 - 1.5 * ch_Jiki1_1_BonBon_Cnt), 80 + Plus_V1_Y)
+                    PyLine5.Dispose()
 
 
                     Dim MyFont1_2 As System.Drawing.Font = New Font("Geneva", 12, FontStyle.Bold)
                     Dim Brs1_2 As System.Drawing.SolidBrush = New SolidBrush(Color.Yellow)
                     Dim Psn1_2 As System.Drawing.Point = New Point(330, 50 + Plus_V1_Y)
-                    Graphics.FromImage(CanvasWork).DrawString("GAME TIME", MyFont1_2, Brs1_2, Psn1_2)
+                    GrGage.DrawString("GAME TIME", MyFont1_2, Brs1_2, Psn1_2)
+                    MyFont1_2.Dispose()
+                    Brs1_2.Dispose()
 
 
                     Dim PyLine2 As System.Drawing.Pen
                     PyLine2 = New Pen(Color.DarkOrange, 12.0)
-                    Graphics.FromImage(CanvasWork).DrawLine(PyLine2, 320, 80 + Plus_V1_Y, 650, 80 + Plus_V1_Y)
+                    GrGage.DrawLine(PyLine2, 320, 80 + Plus_V1_Y, 650, 80 + Plus_V1_Y)
+                    PyLine2.Dispose()
 
 
                     Dim PyLine4 As System.Drawing.Pen
                     PyLine4 = New Pen(Color.Yellow, 4.0)
                     ' Grows 0.01 px per tick. Tick 201 gives 332 and tick 18600, where the stage
                     ' resets, gives 516, short of the 650 backing bar.
-                    Graphics.FromImage(CanvasWork).DrawLine(PyLine4, 330, 80 + Plus_V1_Y, CInt(330 + 0.01 * m_GameTime), 80 + Plus_V1_Y)
+                    GrGage.DrawLine(PyLine4, 330, 80 + Plus_V1_Y, CInt(330 + 0.01 * m_GameTime), 80 + Plus_V1_Y)
+                    PyLine4.Dispose()
 
 
                     Dim MyFont1_3 As System.Drawing.Font = New Font("Geneva", 10, FontStyle.Bold)
                     Dim Brs1_3 As System.Drawing.SolidBrush = New SolidBrush(Color.Yellow)
                     Dim Psn1_3 As System.Drawing.Point = New Point(330, 90 + Plus_V1_Y)
-                    Graphics.FromImage(CanvasWork).DrawString("PROCESS", MyFont1_3, Brs1_3, Psn1_3)
+                    GrGage.DrawString("PROCESS", MyFont1_3, Brs1_3, Psn1_3)
+                    MyFont1_3.Dispose()
+                    Brs1_3.Dispose()
 
                 End If
 
                 Dim MyFont9 As System.Drawing.Font = New Font("Geneva", 10, FontStyle.Bold)
                 Dim Brs9 As System.Drawing.SolidBrush = New SolidBrush(Color.Yellow)
                 Dim Psn9 As System.Drawing.Point = New Point(200, 650)
-                Graphics.FromImage(CanvasWork).DrawString("SHOT : " + Str$(ch_Jiki1_1_Shot1_1_Py_St), MyFont9, Brs9, Psn9)
+                GrGage.DrawString("SHOT : " + Str$(ch_Jiki1_1_Shot1_1_Py_St), MyFont9, Brs9, Psn9)
+                MyFont9.Dispose()
+                Brs9.Dispose()
 
                 Dim PyLine6 As System.Drawing.Pen
                 PyLine6 = New Pen(Color.Red, 16.0)
-                Graphics.FromImage(CanvasWork).DrawLine(PyLine6, 200, 680, 396, 680)
+                GrGage.DrawLine(PyLine6, 200, 680, 396, 680)
+                PyLine6.Dispose()
                 Dim PyLine7 As System.Drawing.Pen
                 PyLine7 = New Pen(Color.Yellow, 16.0)
                 ' At 2 px per shot, a value of 98 exactly fills the 200..396 backing bar. Larger
                 ' values run past it.
-                Graphics.FromImage(CanvasWork).DrawLine(PyLine7, 200, 680, CInt(200 + 2 * ch_Jiki1_1_Shot1_1_Py_St), 680)
+                GrGage.DrawLine(PyLine7, 200, 680, CInt(200 + 2 * ch_Jiki1_1_Shot1_1_Py_St), 680)
+                PyLine7.Dispose()
 
 
                 Dim MyFont1_4 As System.Drawing.Font = New Font("Geneva", 10, FontStyle.Bold)
                 Dim Brs1_4 As System.Drawing.SolidBrush = New SolidBrush(Color.Yellow)
                 Dim Psn1_4 As System.Drawing.Point = New Point(470, 650)
-                Graphics.FromImage(CanvasWork).DrawString("BladeCircle : " + Str$(ch_Jiki1_1_BonBon_Cnt), MyFont1_4, Brs1_4, Psn1_4)
+                GrGage.DrawString("BladeCircle : " + Str$(ch_Jiki1_1_BonBon_Cnt), MyFont1_4, Brs1_4, Psn1_4)
+                MyFont1_4.Dispose()
+                Brs1_4.Dispose()
 
                 Dim PyLine2_2 As System.Drawing.Pen
                 PyLine2_2 = New Pen(Color.Magenta, 16.0)
-                Graphics.FromImage(CanvasWork).DrawLine(PyLine2_2, 470, 680, 590, 680)
+                GrGage.DrawLine(PyLine2_2, 470, 680, 590, 680)
+                PyLine2_2.Dispose()
 
 
                 Dim PyLine3_2 As System.Drawing.Pen
@@ -117,11 +137,12 @@ Partial Public Class Form1
                 ' back from 590, so count 20 ends at 482. Values outside 0..20 leave only the
                 ' magenta backing.
                 If ch_Jiki1_1_BonBon_Cnt >= 0 And ch_Jiki1_1_BonBon_Cnt <= 10 Then
-                    Graphics.FromImage(CanvasWork).DrawLine(PyLine3_2, 470, 680, CInt(470 + 12 * ch_Jiki1_1_BonBon_Cnt), 680)
+                    GrGage.DrawLine(PyLine3_2, 470, 680, CInt(470 + 12 * ch_Jiki1_1_BonBon_Cnt), 680)
                 End If
                 If ch_Jiki1_1_BonBon_Cnt >= 11 And ch_Jiki1_1_BonBon_Cnt <= 20 Then
-                    Graphics.FromImage(CanvasWork).DrawLine(PyLine3_2, 470, 680, CInt(590 - 12 * (ch_Jiki1_1_BonBon_Cnt - 11)), 680)
+                    GrGage.DrawLine(PyLine3_2, 470, 680, CInt(590 - 12 * (ch_Jiki1_1_BonBon_Cnt - 11)), 680)
                 End If
+                PyLine3_2.Dispose()
 
 
                 Dim MyFont1_5 As System.Drawing.Font = New Font("Geneva", 12, FontStyle.Bold)
@@ -130,7 +151,8 @@ Partial Public Class Form1
 
                 Dim PyLine10_5 As System.Drawing.Pen
                 PyLine10_5 = New Pen(Color.Red, 24.0)
-                Graphics.FromImage(CanvasWork).DrawLine(PyLine10_5, 990, 680, 1190, 680)
+                GrGage.DrawLine(PyLine10_5, 990, 680, 1190, 680)
+                PyLine10_5.Dispose()
                 Dim PyLine5_5 As System.Drawing.Pen
                 PyLine5_5 = New Pen(Color.Magenta, 16.0)
 
@@ -139,16 +161,20 @@ Partial Public Class Form1
                 ' therefore hold at least 57 entries before this draws, or the index fails. Every
                 ' enemy draws at the same spot, so the longest bar shows.
                 For Ch_Teki1_1 = 0 To ch_Teki1_1_MAX
-                    Graphics.FromImage(CanvasWork).DrawString("BAKUHATU", MyFont1_5, Brs1_5, Psn1_5)
+                    GrGage.DrawString("BAKUHATU", MyFont1_5, Brs1_5, Psn1_5)
                     If ch_Teki1_1_BonBon_Cnt(Ch_Teki1_1) >= 0 And ch_Teki1_1_BonBon_Cnt(Ch_Teki1_1) <= 10 Then
                         ' 18 px per count, so count 10 reaches 1180 inside the 990..1190 red
                         ' backing. Counts 11..20 shrink back from 1180.
-                        Graphics.FromImage(CanvasWork).DrawLine(PyLine5_5, 1000, 680, CInt(1000 + 18 * ch_Teki1_1_BonBon_Cnt(Ch_Teki1_1)), 680)
+                        GrGage.DrawLine(PyLine5_5, 1000, 680, CInt(1000 + 18 * ch_Teki1_1_BonBon_Cnt(Ch_Teki1_1)), 680)
                     End If
                     If ch_Teki1_1_BonBon_Cnt(Ch_Teki1_1) >= 11 And ch_Teki1_1_BonBon_Cnt(Ch_Teki1_1) <= 20 Then
-                        Graphics.FromImage(CanvasWork).DrawLine(PyLine5_5, 1000, 680, CInt(1180 - 18 * (ch_Teki1_1_BonBon_Cnt(Ch_Teki1_1) - 11)), 680)
+                        GrGage.DrawLine(PyLine5_5, 1000, 680, CInt(1180 - 18 * (ch_Teki1_1_BonBon_Cnt(Ch_Teki1_1) - 11)), 680)
                     End If
                 Next Ch_Teki1_1
+                MyFont1_5.Dispose()
+                Brs1_5.Dispose()
+                PyLine5_5.Dispose()
+                End Using
 
 
             End If
@@ -159,15 +185,18 @@ Partial Public Class Form1
     ''' draws only when m_Jiki_No is 1.
     ''' </summary>
     Private Sub Draw_Ptn_JikiSuu1_1_1(ByVal CanvasWork As Bitmap, ByVal Suu600 As Integer)
+        Using gCanvas As Graphics = Graphics.FromImage(CanvasWork)
         '============== Jiki_Number_Display===============
         If (m_Jiki_No = 1) Then
 
             Dim MyFont1 As System.Drawing.Font = New Font("Geneva", 6, FontStyle.Bold)
             Dim Brs1 As System.Drawing.SolidBrush = New SolidBrush(Color.Yellow)
             Dim Psn1 As System.Drawing.Point = New Point(52 + Suu600, 26)
-            Graphics.FromImage(CanvasWork).DrawString("JIKI SUU : ▶ * " + Str$(m_Jiki_Suu), MyFont1, Brs1, Psn1)
+            gCanvas.DrawString("JIKI SUU : ▶ * " + Str$(m_Jiki_Suu), MyFont1, Brs1, Psn1)
+            MyFont1.Dispose() : Brs1.Dispose()
 
         End If
+        End Using
     End Sub
     ''' <summary>
     ''' Shows lives from tick 201 on the stage. Counts 1 to 6 draw one 16x16 icon per life, 20 px
@@ -175,6 +204,7 @@ Partial Public Class Form1
     ''' negative values or counts above 50000 show nothing.
     ''' </summary>
     Private Sub DrawJikiSuu1_1_1(ByVal CanvasWork As Bitmap, ByVal Suu600 As Integer)
+        Using gCanvas As Graphics = Graphics.FromImage(CanvasWork)
         If m_Back_No = 1 Then
             If m_GameTime >= 201 Then
                 If m_Jiki_Suu_Gage_On = 1 Then
@@ -185,62 +215,62 @@ Partial Public Class Form1
 
                     If m_Jiki_Suu = 6 Then
                         '============== Jiki_Number_Display===============
-                        Graphics.FromImage(CanvasWork).DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(100 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
+                        gCanvas.DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(100 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
                         '============== Jiki_Number_Display===============
-                        Graphics.FromImage(CanvasWork).DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(120 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
+                        gCanvas.DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(120 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
                         '============== Jiki_Number_Display===============
-                        Graphics.FromImage(CanvasWork).DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(140 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
+                        gCanvas.DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(140 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
                         '============== Jiki_Number_Display===============
-                        Graphics.FromImage(CanvasWork).DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(160 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
+                        gCanvas.DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(160 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
                         '============== Jiki_Number_Display===============
-                        Graphics.FromImage(CanvasWork).DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(180 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
+                        gCanvas.DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(180 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
                         '============== Jiki_Number_Display===============
-                        Graphics.FromImage(CanvasWork).DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(200 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
+                        gCanvas.DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(200 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
                     End If
 
                     If m_Jiki_Suu = 5 Then
                         '============== Jiki_Number_Display===============
-                        Graphics.FromImage(CanvasWork).DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(100 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
+                        gCanvas.DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(100 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
                         '============== Jiki_Number_Display===============
-                        Graphics.FromImage(CanvasWork).DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(120 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
+                        gCanvas.DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(120 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
                         '============== Jiki_Number_Display===============
-                        Graphics.FromImage(CanvasWork).DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(140 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
+                        gCanvas.DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(140 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
                         '============== Jiki_Number_Display===============
-                        Graphics.FromImage(CanvasWork).DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(160 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
+                        gCanvas.DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(160 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
                         '============== Jiki_Number_Display===============
-                        Graphics.FromImage(CanvasWork).DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(180 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
+                        gCanvas.DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(180 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
                     End If
 
                     If m_Jiki_Suu = 4 Then
                         '============== Jiki_Number_Display===============
-                        Graphics.FromImage(CanvasWork).DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(100 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
+                        gCanvas.DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(100 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
                         '============== Jiki_Number_Display===============
-                        Graphics.FromImage(CanvasWork).DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(120 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
+                        gCanvas.DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(120 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
                         '============== Jiki_Number_Display===============
-                        Graphics.FromImage(CanvasWork).DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(140 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
+                        gCanvas.DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(140 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
                         '============== Jiki_Number_Display===============
-                        Graphics.FromImage(CanvasWork).DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(160 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
+                        gCanvas.DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(160 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
                     End If
 
                     If m_Jiki_Suu = 3 Then
                         '============== Jiki_Number_Display===============
-                        Graphics.FromImage(CanvasWork).DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(100 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
+                        gCanvas.DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(100 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
                         '============== Jiki_Number_Display===============
-                        Graphics.FromImage(CanvasWork).DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(120 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
+                        gCanvas.DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(120 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
                         '============== Jiki_Number_Display===============
-                        Graphics.FromImage(CanvasWork).DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(140 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
+                        gCanvas.DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(140 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
                     End If
 
                     If m_Jiki_Suu = 2 Then
                         '============== Jiki_Number_Display===============
-                        Graphics.FromImage(CanvasWork).DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(100 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
+                        gCanvas.DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(100 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
                         '============== Jiki_Number_Display===============
-                        Graphics.FromImage(CanvasWork).DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(120 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
+                        gCanvas.DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(120 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
                     End If
 
                     If m_Jiki_Suu = 1 Then
                         '============== Jiki_Number_Display===============
-                        Graphics.FromImage(CanvasWork).DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(100 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
+                        gCanvas.DrawImage(PicJikiSuu123.Image, New Rectangle(New Point(100 + Suu600, 22), New Size(16, 16)), New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), GraphicsUnit.Pixel)
                     End If
 
                     If m_Jiki_No = 1 Then
@@ -252,17 +282,20 @@ Partial Public Class Form1
                         ' Limited to 0..6 because counts of 7 and up draw the label with the
                         ' number in Draw_Ptn_JikiSuu1_1_1.
                         If m_Jiki_Suu >= 0 And m_Jiki_Suu <= 6 Then
-                            Graphics.FromImage(CanvasWork).DrawString("JIKI SUU : ", MyFont1, Brs1, Psn1)
+                            gCanvas.DrawString("JIKI SUU : ", MyFont1, Brs1, Psn1)
                         End If
+                        MyFont1.Dispose() : Brs1.Dispose()
 
                     End If
 
                 End If 'If m_Jiki_Suu_Gage_On = 1 Then
             End If 'If m_GameTime >= 201 Then
         End If 'If m_Back_No = 1 Then
+        End Using
     End Sub
 
     Private Sub DisplayScore1_1_1(ByVal CanvasWork As Bitmap)
+        Using gCanvas As Graphics = Graphics.FromImage(CanvasWork)
         If m_Back_No = 1 Then
             If m_GameTime >= 201 Then
                 If m_Score_On = 1 Then
@@ -272,15 +305,17 @@ Partial Public Class Form1
                     Dim Psn1 As System.Drawing.Point = New Point(52, 13)
                     ' Str$ leaves a leading space for a non-negative value, so the number appears
                     ' one space after the colon.
-                    Graphics.FromImage(CanvasWork).DrawString("1P SCORE : " + Str$(m_Score), MyFont1, Brs1, Psn1)
+                    gCanvas.DrawString("1P SCORE : " + Str$(m_Score), MyFont1, Brs1, Psn1)
 
                     Dim Brs2 As System.Drawing.SolidBrush = New SolidBrush(Color.Yellow)
                     Dim Psn2 As System.Drawing.Point = New Point(52, 22)
-                    Graphics.FromImage(CanvasWork).DrawString("1P HISCORE : " + Str$(m_HiScore), MyFont1, Brs2, Psn2)
+                    gCanvas.DrawString("1P HISCORE : " + Str$(m_HiScore), MyFont1, Brs2, Psn2)
+                    MyFont1.Dispose() : Brs1.Dispose() : Brs2.Dispose()
 
                 End If
             End If
         End If
+        End Using
     End Sub
     ''' <summary>
     ''' Plays the title sequence on negative m_GameTime. A black fill covers -1601 to -500. Over it,
@@ -288,12 +323,13 @@ Partial Public Class Form1
     ''' screen, then shrinks back to the centre for 200 ticks.
     ''' </summary>
     Private Sub DisplayTitle1_1(ByVal CanvasWork As Bitmap)
+        Using gCanvas As Graphics = Graphics.FromImage(CanvasWork)
         Dim Suu1 As Integer
 
         ' The black fill must come before both images, or it would paint over them on the shared
         ' ticks.
         If m_GameTime >= -1601 And m_GameTime <= -500 Then
-            Graphics.FromImage(CanvasWork).FillRectangle(Brushes.Black, 0, 0, B1280, B720)
+            gCanvas.FillRectangle(Brushes.Black, 0, 0, B1280, B720)
         End If
 
         If m_GameTime >= -1601 And m_GameTime <= -1400 Then
@@ -301,36 +337,37 @@ Partial Public Class Form1
             ' shape. At offset 200 (tick -1401) it is 1280x720 at (0,0). At offset 0 it is a 0x0
             ' point at (640,360).
             Suu1 = -1601
-            Graphics.FromImage(CanvasWork).DrawImage(PicTitleCg01.Image, CInt(B1280 / 2 - 3.2 * (m_GameTime - Suu1)), CInt(B720 / 2 - 1.8 * (m_GameTime - Suu1)), CInt(6.4 * (m_GameTime - Suu1)), CInt(3.6 * (m_GameTime - Suu1)))
+            gCanvas.DrawImage(PicTitleCg01.Image, CInt(B1280 / 2 - 3.2 * (m_GameTime - Suu1)), CInt(B720 / 2 - 1.8 * (m_GameTime - Suu1)), CInt(6.4 * (m_GameTime - Suu1)), CInt(3.6 * (m_GameTime - Suu1)))
         End If
 
         If m_GameTime >= -1399 And m_GameTime <= -1100 Then
-            Graphics.FromImage(CanvasWork).DrawImage(PicTitleCg01.Image, 0, 0, B1280, B720)
+            gCanvas.DrawImage(PicTitleCg01.Image, 0, 0, B1280, B720)
         End If
 
         If m_GameTime >= -1099 And m_GameTime <= -900 Then
             ' This is the reverse of the zoom in. At offset 0 (tick -1099) the image fills the
             ' screen, and at offset 200 (tick -899) it has shrunk to nothing at (640,360).
             Suu1 = -1099
-            Graphics.FromImage(CanvasWork).DrawImage(PicTitleCg01.Image, CInt(3.2 * (m_GameTime - Suu1)), CInt(1.8 * (m_GameTime - Suu1)), CInt(B1280 - 6.4 * (m_GameTime - Suu1)), CInt(B720 - 3.6 * (m_GameTime - Suu1)))
+            gCanvas.DrawImage(PicTitleCg01.Image, CInt(3.2 * (m_GameTime - Suu1)), CInt(1.8 * (m_GameTime - Suu1)), CInt(B1280 - 6.4 * (m_GameTime - Suu1)), CInt(B720 - 3.6 * (m_GameTime - Suu1)))
         End If
 
         ' The second image starts zooming at -1201, while the first is still held or shrinking.
         ' Because it is drawn after the first, it is the one seen on top from -1201 to -900.
         If m_GameTime >= -1201 And m_GameTime <= -1000 Then
             Suu1 = -1201
-            Graphics.FromImage(CanvasWork).DrawImage(PicTitleCg02.Image, CInt(B1280 / 2 - 3.2 * (m_GameTime - Suu1)), CInt(B720 / 2 - 1.8 * (m_GameTime - Suu1)), CInt(6.4 * (m_GameTime - Suu1)), CInt(3.6 * (m_GameTime - Suu1)))
+            gCanvas.DrawImage(PicTitleCg02.Image, CInt(B1280 / 2 - 3.2 * (m_GameTime - Suu1)), CInt(B720 / 2 - 1.8 * (m_GameTime - Suu1)), CInt(6.4 * (m_GameTime - Suu1)), CInt(3.6 * (m_GameTime - Suu1)))
         End If
 
         If m_GameTime >= -999 And m_GameTime <= -700 Then
-            Graphics.FromImage(CanvasWork).DrawImage(PicTitleCg02.Image, 0, 0, B1280, B720)
+            gCanvas.DrawImage(PicTitleCg02.Image, 0, 0, B1280, B720)
         End If
 
         If m_GameTime >= -699 And m_GameTime <= -500 Then
             Suu1 = -699
-            Graphics.FromImage(CanvasWork).DrawImage(PicTitleCg02.Image, CInt(3.2 * (m_GameTime - Suu1)), CInt(1.8 * (m_GameTime - Suu1)), CInt(B1280 - 6.4 * (m_GameTime - Suu1)), CInt(B720 - 3.6 * (m_GameTime - Suu1)))
+            gCanvas.DrawImage(PicTitleCg02.Image, CInt(3.2 * (m_GameTime - Suu1)), CInt(1.8 * (m_GameTime - Suu1)), CInt(B1280 - 6.4 * (m_GameTime - Suu1)), CInt(B720 - 3.6 * (m_GameTime - Suu1)))
         End If
 
+        End Using
     End Sub
 
     Private Sub InitData1_1()
