@@ -229,6 +229,7 @@ Partial Public Class Form1
                                   ch_Back1_0_0_O_B00_Py(0)),
                         New Size(2560 - ch_Back1_0_0_O_B00_Dx(0), B720)),
                         New Rectangle(New Point(2 + ch_Back1_0_0_O_B00_Dx(0), 0), New Size(2560 - ch_Back1_0_0_O_B00_Dx(0), B720)), GraphicsUnit.Pixel)
+                    g.Dispose()
                 End If
             End If
         End If
@@ -290,6 +291,7 @@ Partial Public Class Form1
                                  ch_Back1_0_0_O_B00_Py(5) + 377 + 171),
                        New Size(B1280, 174)),
                        New Rectangle(New Point(0, 548), New Size(B1280, 174)), GraphicsUnit.Pixel)
+                    g.Dispose()
                 End If
             End If
         End If
