@@ -358,7 +358,9 @@ Partial Public Class Form1
             If Tenmetu = 1 Then
             Else
 
-                Graphics.FromImage(CanvasWork).DrawImage(Me.PicJiki01.Image, px, py, 40 * 2, 30 * 2)
+                Using gJiki As Graphics = Graphics.FromImage(CanvasWork)
+                    gJiki.DrawImage(Me.PicJiki01.Image, px, py, 40 * 2, 30 * 2)
+                End Using
 
             End If
         End If
