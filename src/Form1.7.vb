@@ -210,6 +210,8 @@ Partial Public Class Form1
                                 End If
                             End If
                         Next
+                        g.Dispose()
+                        MyTransform.Dispose()
                     End If
                 End If
             Next
@@ -300,6 +302,7 @@ Partial Public Class Form1
                             ' (Px, Py). Example: k = 0 gives 16x16 from x = 0, and k = 7 gives 2x2
                             ' from x = 56, so the strip must be at least 64 px wide.
                             g.DrawImage(PicHahenen_0_7.Image, New Rectangle(New Point(ch_Jiki1_1_Stb1_1_Shot1_1_Px(c_counter, c_counter2, c_counter3) - 8 + c_counter3, ch_Jiki1_1_Stb1_1_Shot1_1_Py(c_counter, c_counter2, c_counter3) - 8 + c_counter3), New Size(16 - 2 * c_counter3, 16 - 2 * c_counter3)), New Rectangle(New Point(8 * c_counter3, 0), New Size(8, 8)), GraphicsUnit.Pixel)
+                            g.Dispose()
                         End If
                     Next
                 Next
