@@ -81,34 +81,42 @@ Partial Public Class Form1
 						If i >= 0 And i <= 15 Then
 							ig = Graphics.FromImage(CanvasWork)
 							ig.DrawImage(PicZbak5bb.Image, New Rectangle(New Point((ch_Jiki1_1_Bakuhatuen1_1_0_x(i) - 10), (ch_Jiki1_1_Bakuhatuen1_1_0_y(i) - 10)), New Size(20, 20)), New Rectangle(New Point(80, 0), New Size(80, 80)), GraphicsUnit.Pixel)
+							ig.Dispose()
 						End If
 						If i >= 16 And i <= 31 Then
 							ig = Graphics.FromImage(CanvasWork)
 							ig.DrawImage(PicZbak5bb.Image, New Rectangle(New Point((ch_Jiki1_1_Bakuhatuen1_1_0_x(i) - 20), (ch_Jiki1_1_Bakuhatuen1_1_0_y(i) - 20)), New Size(40, 40)), New Rectangle(New Point(160, 0), New Size(80, 80)), GraphicsUnit.Pixel)
+							ig.Dispose()
 						End If
 						If i >= 32 And i <= 47 Then
 							ig = Graphics.FromImage(CanvasWork)
 							ig.DrawImage(PicZbak5bb.Image, New Rectangle(New Point((ch_Jiki1_1_Bakuhatuen1_1_0_x(i) - 30), (ch_Jiki1_1_Bakuhatuen1_1_0_y(i) - 30)), New Size(60, 60)), New Rectangle(New Point(240, 0), New Size(80, 80)), GraphicsUnit.Pixel)
+							ig.Dispose()
 						End If
 						If i >= 48 And i <= ch_Teki1_1_Bakuhatuen1_1_0_MAX Then
 							ig = Graphics.FromImage(CanvasWork)
 							ig.DrawImage(PicZbak5bb.Image, New Rectangle(New Point((ch_Jiki1_1_Bakuhatuen1_1_0_x(i) - 40), (ch_Jiki1_1_Bakuhatuen1_1_0_y(i) - 40)), New Size(80, 80)), New Rectangle(New Point(400, 0), New Size(80, 80)), GraphicsUnit.Pixel)
+							ig.Dispose()
 						End If
 						If i >= 65 And i <= ch_Teki1_1_V4_Val0_0_0_MAX Then
 							ig = Graphics.FromImage(CanvasWork)
 							ig.DrawImage(PicZbak5bb.Image, New Rectangle(New Point((ch_Jiki1_1_Bakuhatuen1_1_0_x(i) - 10), (ch_Jiki1_1_Bakuhatuen1_1_0_y(i) - 10)), New Size(20, 20)), New Rectangle(New Point(80, 0), New Size(80, 80)), GraphicsUnit.Pixel)
+							ig.Dispose()
 						End If
 						If i >= 80 And i <= 96 Then
 							ig = Graphics.FromImage(CanvasWork)
 							ig.DrawImage(PicZbak5bb.Image, New Rectangle(New Point((ch_Jiki1_1_Bakuhatuen1_1_0_x(i) - 20), (ch_Jiki1_1_Bakuhatuen1_1_0_y(i) - 20)), New Size(40, 40)), New Rectangle(New Point(160, 0), New Size(80, 80)), GraphicsUnit.Pixel)
+							ig.Dispose()
 						End If
 						If i >= 98 And i <= 109 Then
 							ig = Graphics.FromImage(CanvasWork)
 							ig.DrawImage(PicZbak5bb.Image, New Rectangle(New Point((ch_Jiki1_1_Bakuhatuen1_1_0_x(i) - 30), (ch_Jiki1_1_Bakuhatuen1_1_0_y(i) - 30)), New Size(60, 60)), New Rectangle(New Point(240, 0), New Size(80, 80)), GraphicsUnit.Pixel)
+							ig.Dispose()
 						End If
 						If i >= 110 And i <= ch_Jiki1_1_Bakuhatuen1_1_0_MAX Then
 							ig = Graphics.FromImage(CanvasWork)
 							ig.DrawImage(PicZbak5bb.Image, New Rectangle(New Point((ch_Jiki1_1_Bakuhatuen1_1_0_x(i) - 40), (ch_Jiki1_1_Bakuhatuen1_1_0_y(i) - 40)), New Size(80, 80)), New Rectangle(New Point(400, 0), New Size(80, 80)), GraphicsUnit.Pixel)
+							ig.Dispose()
 						End If
 					End If
 				End If
@@ -128,6 +136,7 @@ Partial Public Class Form1
 			' Width and height grow from 0 to 378x90 by count 10. The top moves up 5 per step, so
 			' the blade stays centred on Py+30.
 			ig.DrawImage(Img, New Rectangle(New Point(ch_Jiki1_1_Px + 80, ch_Jiki1_1_Py + 30 - 5 * (ch_Jiki1_1_BonBon_Cnt - 1)), New Size(42 * (ch_Jiki1_1_BonBon_Cnt - 1), 10 * (ch_Jiki1_1_BonBon_Cnt - 1))), New Rectangle(New Point(0, 0), New Size(420, 100)), GraphicsUnit.Pixel)
+			ig.Dispose()
 		End If
 		
 		
@@ -138,6 +147,7 @@ Partial Public Class Form1
 			ig = Graphics.FromImage(CanvasWork)
 			ig.Transform = mtx
 			ig.DrawImage(Img, New Rectangle(New Point(ch_Jiki1_1_Px + 80, ch_Jiki1_1_Py + 30 - 50), New Size(420, 100)), New Rectangle(New Point(0, 0), New Size(420, 100)), GraphicsUnit.Pixel)
+			ig.Dispose()
 		End If
 		
 		' Count 31 also matches the rotating phase, so the blade is drawn twice on that frame. The
@@ -145,7 +155,9 @@ Partial Public Class Form1
 		If ch_Jiki1_1_BonBon_Cnt >= 31 And ch_Jiki1_1_BonBon_Cnt <= 41 Then
 			ig = Graphics.FromImage(CanvasWork)
 			ig.DrawImage(Img, New Rectangle(New Point(ch_Jiki1_1_Px + 80, ch_Jiki1_1_Py + 30 - 50 + 5 * (ch_Jiki1_1_BonBon_Cnt - 31)), New Size(420 - 42 * (ch_Jiki1_1_BonBon_Cnt - 31), 100 - 10 * (ch_Jiki1_1_BonBon_Cnt - 31))), New Rectangle(New Point(0, 0), New Size(420, 100)), GraphicsUnit.Pixel)
+			ig.Dispose()
 		End If
+		mtx.Dispose()
 		
 	End Sub
 	
@@ -374,6 +386,8 @@ Partial Public Class Form1
 									ig = Graphics.FromImage(CanvasWork)
 									ig.Transform = mtx
 									ig.DrawImage(PicItem1_1.Image, New Rectangle(New Point(ch_Item1_1_x(i0, i), ch_Item1_1_y(i0, i)), New Size(24, 24)), New Rectangle(New Point(0, 0), New Size(24, 24)), GraphicsUnit.Pixel)
+									ig.Dispose()
+									mtx.Dispose()
 								End If
 							End If
 						Next 
