@@ -192,8 +192,8 @@ Partial Public Class Form1
                 If ti1_1 >= 3 And ti1_1 <= 5 Or _
                      ti1_1 >= 33 And ti1_1 <= 36 Then
 
-                    ' Ticks 1 to 30 are a lead-in. On reaching 121 the counter is set back to 31,
-                    ' so this method repeats only 31 to 120.
+                    ' Ticks 1 to 30 are a lead-in. On reaching 121 the counter is set back to 30,
+                    ' so the next call resumes at 31 and this method repeats only 31 to 120.
                     If ch_Teki1_1_Mrt1_1(ti1_1) >= 0 And ch_Teki1_1_Mrt1_1(ti1_1) <= 121 Then
                         ch_Teki1_1_Mrt1_1(ti1_1) += 1
                     End If
@@ -245,7 +245,7 @@ Partial Public Class Form1
                     End If
 
                     If ch_Teki1_1_Mrt1_1(ti1_1) >= 121 Then
-                        ch_Teki1_1_Mrt1_1(ti1_1) = 31
+                        ch_Teki1_1_Mrt1_1(ti1_1) = 30
                     End If
 
                     '移動場所
@@ -312,7 +312,7 @@ Partial Public Class Form1
                     End If
 
                     If ch_Teki1_1_Mrt1_1(ti1_1) >= 121 Then
-                        ch_Teki1_1_Mrt1_1(ti1_1) = 31
+                        ch_Teki1_1_Mrt1_1(ti1_1) = 30
                     End If
 
                     '移動場所

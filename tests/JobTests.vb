@@ -99,6 +99,23 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Sub Job05_AnUpwardEnemyEndsEachLapOfItsWeaveOnItsStartingHeading()
+        StartStage()
+        CType(Field(f, "ch_Teki1_1_Active"), Integer())(3) = 1
+        CType(Field(f, "ch_Teki1_1_Mrt1_1"), Integer())(3) = 120
+        Dim heading = CType(Field(f, "ch_Teki1_1_Mr1_1"), Integer())
+        Dim start = heading(3)
+        Dim move = GetType(Form1).GetMethod("MoveTeki1_1", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        For lap = 1 To 2
+            ' One call wraps the counter past 120, the next 90 run its ticks 31 to 120 once.
+            For i = 1 To 91
+                move.Invoke(f, {3})
+            Next
+            Assert.Equal(start, heading(3))
+        Next
+    End Sub
+
+    <Fact>
     Sub Job06_MousePlaySteersAndFiresOnlyWhileOn()
         StartStage()
         f.MousePlayOffToolStripMenuItem.PerformClick()
