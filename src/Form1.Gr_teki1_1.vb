@@ -160,6 +160,8 @@ Partial Public Class Form1
                                         GraphicsUnit.Pixel)
 
                     End If
+                    gf.Dispose()
+                    myMatrix.Dispose()
 
                 End If
             Next j
@@ -375,6 +377,8 @@ Partial Public Class Form1
                         New Rectangle(New Point(0, 0), New Size(30, 14)),
                                     GraphicsUnit.Pixel)
                     End If
+                    gf.Dispose()
+                    myMatrix.Dispose()
 
                 End If
             Next j
