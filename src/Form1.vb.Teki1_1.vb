@@ -141,6 +141,8 @@ Partial Public Class Form1
                             ' the rotation stays about the centre.
                             g.DrawImage(PicT_Zak1_Val00.Image, New Rectangle(New Point(ch_Teki1_1_V5_Val0_0_0_x(Kazu0, Kazu1) - 23, ch_Teki1_1_V5_Val0_0_0_y(Kazu0, Kazu1) - 5), New Size(46, 10)), New Rectangle(New Point(0, 0), New Size(46, 10)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        myMatrix1.Dispose()
 
                     End If
 
@@ -160,6 +162,8 @@ Partial Public Class Form1
                         If Kazu0 >= 33 And Kazu0 <= 40 Then
                             g.DrawImage(PicZak6_Val01.Image, New Rectangle(New Point(ch_Teki1_1_V5_Val0_0_0_x(Kazu0, Kazu1) - 8, ch_Teki1_1_V5_Val0_0_0_y(Kazu0, Kazu1) - 8), New Size(16, 16)), New Rectangle(New Point(0, 0), New Size(16, 16)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        myMatrix1.Dispose()
 
                     End If
 
@@ -179,6 +183,8 @@ Partial Public Class Form1
                             ' Changing that constant resizes this sprite as well as the row count.
                             g.DrawImage(PicT_Zak3_1_Val01.Image, New Rectangle(New Point(ch_Teki1_1_V5_Val0_0_0_x(Kazu0, Kazu1) - 28, ch_Teki1_1_V5_Val0_0_0_y(Kazu0, Kazu1) - 9), New Size(ch_Teki1_1_MAX, 18)), New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 18)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        myMatrix1.Dispose()
                     End If
                 Next Kazu1
             Next Kazu0
@@ -198,6 +204,8 @@ Partial Public Class Form1
                         If Kazu0 >= 47 And Kazu0 <= 49 Then
                             g.DrawImage(PicZak1_Robo00_Val02.Image, New Rectangle(New Point(ch_Teki1_1_V5_Val0_0_0_x(Kazu0, Kazu1) - 23, ch_Teki1_1_V5_Val0_0_0_y(Kazu0, Kazu1) - 6), New Size(46, 12)), New Rectangle(New Point(0, 0), New Size(46, 12)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        myMatrix1.Dispose()
                     End If
                 Next Kazu1
             Next Kazu0
@@ -431,6 +439,8 @@ Partial Public Class Form1
                         If Kazu0 >= 47 And Kazu0 <= 49 Then
                             g.DrawImage(PicZak1_Robo00_Val04.Image, New Rectangle(New Point(ch_Teki1_1_MJ_V5_Val0_0_0_x(Kazu0, Kazu1) - 24, ch_Teki1_1_MJ_V5_Val0_0_0_y(Kazu0, Kazu1) - 8), New Size(48, 16)), New Rectangle(New Point(0, 0), New Size(48, 16)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        myMatrix1.Dispose()
 
                     End If
 
@@ -448,6 +458,8 @@ Partial Public Class Form1
                         g = Graphics.FromImage(CanvasWork)
                         g.Transform = myMatrix1
                         g.DrawImage(PicZak1_Robo00_Val05.Image, New Rectangle(New Point(ch_Teki1_1_MJ_V5_Val0_0_0_x(Kazu0, Kazu1) - 27, ch_Teki1_1_MJ_V5_Val0_0_0_y(Kazu0, Kazu1) - 10), New Size(54, 20)), New Rectangle(New Point(0, 0), New Size(54, 20)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        myMatrix1.Dispose()
                     End If
                 Next Kazu1
             Next Kazu0
