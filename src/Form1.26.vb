@@ -23,6 +23,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub DisplayScoreRanking1_1_1(ByVal CanvasWork As Bitmap, ByVal Suu7001 As Integer, ByVal Suu7500 As Integer,
             ByVal Color_Y As Color)
+        Using gCanvas As Graphics = Graphics.FromImage(CanvasWork)
         ' These points are only assigned inside the draw block below.
         Dim drawPoint1 As New Point()
         Dim drawPoint2 As New Point()
@@ -59,104 +60,104 @@ Partial Public Class Form1
                 ' The title banner runs from edge + 300 to edge + 800, so it ends where the third
                 ' column begins. Source and destination are the same size, so nothing is scaled
                 ' and only the top-left 500x50 of the image is used.
-                Graphics.FromImage(CanvasWork).DrawImage(PicScoreBana0_0.Image,
+                gCanvas.DrawImage(PicScoreBana0_0.Image,
                     New Rectangle(New Point(1389 - 6 * (m_GameTime - Suu7001) + 300, 60), New Size(500, 50)),
                     New Rectangle(New Point(0, 0), New Size(500, 50)), GraphicsUnit.Pixel)
                 ' First column: ten 300x50 panels stacked every 50 pixels from y 110 to 560, so
                 ' they touch without gaps. Each copies the top-left 300x50 of PicScoreBana0_1
                 ' unscaled.
-                Graphics.FromImage(CanvasWork).DrawImage(PicScoreBana0_1.Image,
+                gCanvas.DrawImage(PicScoreBana0_1.Image,
                     New Rectangle(New Point(1389 - 6 * (m_GameTime - Suu7001), 110), New Size(300, 50)),
                     New Rectangle(New Point(0, 0), New Size(300, 50)), GraphicsUnit.Pixel)
-                Graphics.FromImage(CanvasWork).DrawImage(PicScoreBana0_1.Image,
+                gCanvas.DrawImage(PicScoreBana0_1.Image,
                     New Rectangle(New Point(1389 - 6 * (m_GameTime - Suu7001), 160), New Size(300, 50)),
                     New Rectangle(New Point(0, 0), New Size(300, 50)), GraphicsUnit.Pixel)
-                Graphics.FromImage(CanvasWork).DrawImage(PicScoreBana0_1.Image,
+                gCanvas.DrawImage(PicScoreBana0_1.Image,
                     New Rectangle(New Point(1389 - 6 * (m_GameTime - Suu7001), 210), New Size(300, 50)),
                     New Rectangle(New Point(0, 0), New Size(300, 50)), GraphicsUnit.Pixel)
-                Graphics.FromImage(CanvasWork).DrawImage(PicScoreBana0_1.Image,
+                gCanvas.DrawImage(PicScoreBana0_1.Image,
                     New Rectangle(New Point(1389 - 6 * (m_GameTime - Suu7001), 260), New Size(300, 50)),
                     New Rectangle(New Point(0, 0), New Size(300, 50)), GraphicsUnit.Pixel)
-                Graphics.FromImage(CanvasWork).DrawImage(PicScoreBana0_1.Image,
+                gCanvas.DrawImage(PicScoreBana0_1.Image,
                     New Rectangle(New Point(1389 - 6 * (m_GameTime - Suu7001), 310), New Size(300, 50)),
                     New Rectangle(New Point(0, 0), New Size(300, 50)), GraphicsUnit.Pixel)
-                Graphics.FromImage(CanvasWork).DrawImage(PicScoreBana0_1.Image,
+                gCanvas.DrawImage(PicScoreBana0_1.Image,
                     New Rectangle(New Point(1389 - 6 * (m_GameTime - Suu7001), 360), New Size(300, 50)),
                     New Rectangle(New Point(0, 0), New Size(300, 50)), GraphicsUnit.Pixel)
-                Graphics.FromImage(CanvasWork).DrawImage(PicScoreBana0_1.Image,
+                gCanvas.DrawImage(PicScoreBana0_1.Image,
                     New Rectangle(New Point(1389 - 6 * (m_GameTime - Suu7001), 410), New Size(300, 50)),
                     New Rectangle(New Point(0, 0), New Size(300, 50)), GraphicsUnit.Pixel)
-                Graphics.FromImage(CanvasWork).DrawImage(PicScoreBana0_1.Image,
+                gCanvas.DrawImage(PicScoreBana0_1.Image,
                     New Rectangle(New Point(1389 - 6 * (m_GameTime - Suu7001), 460), New Size(300, 50)),
                     New Rectangle(New Point(0, 0), New Size(300, 50)), GraphicsUnit.Pixel)
-                Graphics.FromImage(CanvasWork).DrawImage(PicScoreBana0_1.Image,
+                gCanvas.DrawImage(PicScoreBana0_1.Image,
                     New Rectangle(New Point(1389 - 6 * (m_GameTime - Suu7001), 510), New Size(300, 50)),
                     New Rectangle(New Point(0, 0), New Size(300, 50)), GraphicsUnit.Pixel)
-                Graphics.FromImage(CanvasWork).DrawImage(PicScoreBana0_1.Image,
+                gCanvas.DrawImage(PicScoreBana0_1.Image,
                     New Rectangle(New Point(1389 - 6 * (m_GameTime - Suu7001), 560), New Size(300, 50)),
                     New Rectangle(New Point(0, 0), New Size(300, 50)), GraphicsUnit.Pixel)
                 ' Second column, 400 pixels right of the edge; the 100-pixel gap between columns
                 ' is 400 minus the 300-pixel panel width.
-                Graphics.FromImage(CanvasWork).DrawImage(PicScoreBana0_1.Image,
+                gCanvas.DrawImage(PicScoreBana0_1.Image,
                     New Rectangle(New Point(1389 - 6 * (m_GameTime - Suu7001) + 400, 110), New Size(300, 50)),
                     New Rectangle(New Point(0, 0), New Size(300, 50)), GraphicsUnit.Pixel)
-                Graphics.FromImage(CanvasWork).DrawImage(PicScoreBana0_1.Image,
+                gCanvas.DrawImage(PicScoreBana0_1.Image,
                     New Rectangle(New Point(1389 - 6 * (m_GameTime - Suu7001) + 400, 160), New Size(300, 50)),
                     New Rectangle(New Point(0, 0), New Size(300, 50)), GraphicsUnit.Pixel)
-                Graphics.FromImage(CanvasWork).DrawImage(PicScoreBana0_1.Image,
+                gCanvas.DrawImage(PicScoreBana0_1.Image,
                     New Rectangle(New Point(1389 - 6 * (m_GameTime - Suu7001) + 400, 210), New Size(300, 50)),
                     New Rectangle(New Point(0, 0), New Size(300, 50)), GraphicsUnit.Pixel)
-                Graphics.FromImage(CanvasWork).DrawImage(PicScoreBana0_1.Image,
+                gCanvas.DrawImage(PicScoreBana0_1.Image,
                     New Rectangle(New Point(1389 - 6 * (m_GameTime - Suu7001) + 400, 260), New Size(300, 50)),
                     New Rectangle(New Point(0, 0), New Size(300, 50)), GraphicsUnit.Pixel)
-                Graphics.FromImage(CanvasWork).DrawImage(PicScoreBana0_1.Image,
+                gCanvas.DrawImage(PicScoreBana0_1.Image,
                     New Rectangle(New Point(1389 - 6 * (m_GameTime - Suu7001) + 400, 310), New Size(300, 50)),
                     New Rectangle(New Point(0, 0), New Size(300, 50)), GraphicsUnit.Pixel)
-                Graphics.FromImage(CanvasWork).DrawImage(PicScoreBana0_1.Image,
+                gCanvas.DrawImage(PicScoreBana0_1.Image,
                     New Rectangle(New Point(1389 - 6 * (m_GameTime - Suu7001) + 400, 360), New Size(300, 50)),
                     New Rectangle(New Point(0, 0), New Size(300, 50)), GraphicsUnit.Pixel)
-                Graphics.FromImage(CanvasWork).DrawImage(PicScoreBana0_1.Image,
+                gCanvas.DrawImage(PicScoreBana0_1.Image,
                     New Rectangle(New Point(1389 - 6 * (m_GameTime - Suu7001) + 400, 410), New Size(300, 50)),
                     New Rectangle(New Point(0, 0), New Size(300, 50)), GraphicsUnit.Pixel)
-                Graphics.FromImage(CanvasWork).DrawImage(PicScoreBana0_1.Image,
+                gCanvas.DrawImage(PicScoreBana0_1.Image,
                     New Rectangle(New Point(1389 - 6 * (m_GameTime - Suu7001) + 400, 460), New Size(300, 50)),
                     New Rectangle(New Point(0, 0), New Size(300, 50)), GraphicsUnit.Pixel)
-                Graphics.FromImage(CanvasWork).DrawImage(PicScoreBana0_1.Image,
+                gCanvas.DrawImage(PicScoreBana0_1.Image,
                     New Rectangle(New Point(1389 - 6 * (m_GameTime - Suu7001) + 400, 510), New Size(300, 50)),
                     New Rectangle(New Point(0, 0), New Size(300, 50)), GraphicsUnit.Pixel)
-                Graphics.FromImage(CanvasWork).DrawImage(PicScoreBana0_1.Image,
+                gCanvas.DrawImage(PicScoreBana0_1.Image,
                     New Rectangle(New Point(1389 - 6 * (m_GameTime - Suu7001) + 400, 560), New Size(300, 50)),
                     New Rectangle(New Point(0, 0), New Size(300, 50)), GraphicsUnit.Pixel)
                 ' Third column, 800 pixels right of the edge. It ends at edge + 1100, and the
                 ' character picture begins 100 pixels after that.
-                Graphics.FromImage(CanvasWork).DrawImage(PicScoreBana0_1.Image,
+                gCanvas.DrawImage(PicScoreBana0_1.Image,
                     New Rectangle(New Point(1389 - 6 * (m_GameTime - Suu7001) + 800, 110), New Size(300, 50)),
                     New Rectangle(New Point(0, 0), New Size(300, 50)), GraphicsUnit.Pixel)
-                Graphics.FromImage(CanvasWork).DrawImage(PicScoreBana0_1.Image,
+                gCanvas.DrawImage(PicScoreBana0_1.Image,
                     New Rectangle(New Point(1389 - 6 * (m_GameTime - Suu7001) + 800, 160), New Size(300, 50)),
                     New Rectangle(New Point(0, 0), New Size(300, 50)), GraphicsUnit.Pixel)
-                Graphics.FromImage(CanvasWork).DrawImage(PicScoreBana0_1.Image,
+                gCanvas.DrawImage(PicScoreBana0_1.Image,
                     New Rectangle(New Point(1389 - 6 * (m_GameTime - Suu7001) + 800, 210), New Size(300, 50)),
                     New Rectangle(New Point(0, 0), New Size(300, 50)), GraphicsUnit.Pixel)
-                Graphics.FromImage(CanvasWork).DrawImage(PicScoreBana0_1.Image,
+                gCanvas.DrawImage(PicScoreBana0_1.Image,
                     New Rectangle(New Point(1389 - 6 * (m_GameTime - Suu7001) + 800, 260), New Size(300, 50)),
                     New Rectangle(New Point(0, 0), New Size(300, 50)), GraphicsUnit.Pixel)
-                Graphics.FromImage(CanvasWork).DrawImage(PicScoreBana0_1.Image,
+                gCanvas.DrawImage(PicScoreBana0_1.Image,
                     New Rectangle(New Point(1389 - 6 * (m_GameTime - Suu7001) + 800, 310), New Size(300, 50)),
                     New Rectangle(New Point(0, 0), New Size(300, 50)), GraphicsUnit.Pixel)
-                Graphics.FromImage(CanvasWork).DrawImage(PicScoreBana0_1.Image,
+                gCanvas.DrawImage(PicScoreBana0_1.Image,
                     New Rectangle(New Point(1389 - 6 * (m_GameTime - Suu7001) + 800, 360), New Size(300, 50)),
                     New Rectangle(New Point(0, 0), New Size(300, 50)), GraphicsUnit.Pixel)
-                Graphics.FromImage(CanvasWork).DrawImage(PicScoreBana0_1.Image,
+                gCanvas.DrawImage(PicScoreBana0_1.Image,
                     New Rectangle(New Point(1389 - 6 * (m_GameTime - Suu7001) + 800, 410), New Size(300, 50)),
                     New Rectangle(New Point(0, 0), New Size(300, 50)), GraphicsUnit.Pixel)
-                Graphics.FromImage(CanvasWork).DrawImage(PicScoreBana0_1.Image,
+                gCanvas.DrawImage(PicScoreBana0_1.Image,
                     New Rectangle(New Point(1389 - 6 * (m_GameTime - Suu7001) + 800, 460), New Size(300, 50)),
                     New Rectangle(New Point(0, 0), New Size(300, 50)), GraphicsUnit.Pixel)
-                Graphics.FromImage(CanvasWork).DrawImage(PicScoreBana0_1.Image,
+                gCanvas.DrawImage(PicScoreBana0_1.Image,
                     New Rectangle(New Point(1389 - 6 * (m_GameTime - Suu7001) + 800, 510), New Size(300, 50)),
                     New Rectangle(New Point(0, 0), New Size(300, 50)), GraphicsUnit.Pixel)
-                Graphics.FromImage(CanvasWork).DrawImage(PicScoreBana0_1.Image,
+                gCanvas.DrawImage(PicScoreBana0_1.Image,
                     New Rectangle(New Point(1389 - 6 * (m_GameTime - Suu7001) + 800, 560), New Size(300, 50)),
                     New Rectangle(New Point(0, 0), New Size(300, 50)), GraphicsUnit.Pixel)
 
@@ -170,78 +171,80 @@ Partial Public Class Form1
                 ' When m_Score is below 14500 the lower ranks go negative. Str puts a leading
                 ' space before a non-negative number and only a minus sign before a negative one,
                 ' so the gap after the colon differs.
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-01 : " + Str(m_Score), drawFont, drawBrush3, drawPoint1)
+                gCanvas.DrawString("Sc-No-01 : " + Str(m_Score), drawFont, drawBrush3, drawPoint1)
                 ' The constant 179 equals 129 + 50, which keeps this row on the 50-pixel pitch;
                 ' changing it moves rows 2, 12 and 22 out of line with their panels.
                 drawPoint2 = New Point(1389 - 6 * (m_GameTime - Suu7001) + 61, ch_Teki1_1_V9_Val0_0_0_MAX)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-02 : " + Str(m_Score - 500), drawFont, drawBrush3, drawPoint2)
+                gCanvas.DrawString("Sc-No-02 : " + Str(m_Score - 500), drawFont, drawBrush3, drawPoint2)
                 drawPoint3 = New Point(1389 - 6 * (m_GameTime - Suu7001) + 61, 229)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-03 : " + Str(m_Score - 1000), drawFont, drawBrush3, drawPoint3)
+                gCanvas.DrawString("Sc-No-03 : " + Str(m_Score - 1000), drawFont, drawBrush3, drawPoint3)
                 drawPoint4 = New Point(1389 - 6 * (m_GameTime - Suu7001) + 61, 279)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-04 : " + Str(m_Score - 1500), drawFont, drawBrush3, drawPoint4)
+                gCanvas.DrawString("Sc-No-04 : " + Str(m_Score - 1500), drawFont, drawBrush3, drawPoint4)
                 drawPoint5 = New Point(1389 - 6 * (m_GameTime - Suu7001) + 61, 329)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-05 : " + Str(m_Score - 2000), drawFont, drawBrush3, drawPoint5)
+                gCanvas.DrawString("Sc-No-05 : " + Str(m_Score - 2000), drawFont, drawBrush3, drawPoint5)
                 drawPoint6 = New Point(1389 - 6 * (m_GameTime - Suu7001) + 61, 379)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-06 : " + Str(m_Score - 2500), drawFont, drawBrush3, drawPoint6)
+                gCanvas.DrawString("Sc-No-06 : " + Str(m_Score - 2500), drawFont, drawBrush3, drawPoint6)
                 drawPoint7 = New Point(1389 - 6 * (m_GameTime - Suu7001) + 61, 429)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-07 : " + Str(m_Score - 3000), drawFont, drawBrush3, drawPoint7)
+                gCanvas.DrawString("Sc-No-07 : " + Str(m_Score - 3000), drawFont, drawBrush3, drawPoint7)
                 drawPoint8 = New Point(1389 - 6 * (m_GameTime - Suu7001) + 61, 479)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-08 : " + Str(m_Score - 3500), drawFont, drawBrush3, drawPoint8)
+                gCanvas.DrawString("Sc-No-08 : " + Str(m_Score - 3500), drawFont, drawBrush3, drawPoint8)
                 drawPoint9 = New Point(1389 - 6 * (m_GameTime - Suu7001) + 61, 529)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-09 : " + Str(m_Score - 4000), drawFont, drawBrush3, drawPoint9)
+                gCanvas.DrawString("Sc-No-09 : " + Str(m_Score - 4000), drawFont, drawBrush3, drawPoint9)
                 drawPoint10 = New Point(1389 - 6 * (m_GameTime - Suu7001) + 61, 579)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-10 : " + Str(m_Score - 4500), drawFont, drawBrush3, drawPoint10)
+                gCanvas.DrawString("Sc-No-10 : " + Str(m_Score - 4500), drawFont, drawBrush3, drawPoint10)
                 drawPoint11 = New Point(1389 - 6 * (m_GameTime - Suu7001) + 400 + 61, 129)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-11 : " + Str(m_Score - 5000), drawFont, drawBrush3, drawPoint11)
+                gCanvas.DrawString("Sc-No-11 : " + Str(m_Score - 5000), drawFont, drawBrush3, drawPoint11)
                 drawPoint12 = New Point(1389 - 6 * (m_GameTime - Suu7001) + 400 + 61, ch_Teki1_1_V9_Val0_0_0_MAX)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-12 : " + Str(m_Score - 5500), drawFont, drawBrush3, drawPoint12)
+                gCanvas.DrawString("Sc-No-12 : " + Str(m_Score - 5500), drawFont, drawBrush3, drawPoint12)
                 drawPoint13 = New Point(1389 - 6 * (m_GameTime - Suu7001) + 400 + 61, 229)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-13 : " + Str(m_Score - 6000), drawFont, drawBrush3, drawPoint13)
+                gCanvas.DrawString("Sc-No-13 : " + Str(m_Score - 6000), drawFont, drawBrush3, drawPoint13)
                 drawPoint14 = New Point(1389 - 6 * (m_GameTime - Suu7001) + 400 + 61, 279)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-14 : " + Str(m_Score - 6500), drawFont, drawBrush3, drawPoint14)
+                gCanvas.DrawString("Sc-No-14 : " + Str(m_Score - 6500), drawFont, drawBrush3, drawPoint14)
                 drawPoint15 = New Point(1389 - 6 * (m_GameTime - Suu7001) + 400 + 61, 329)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-15 : " + Str(m_Score - 7000), drawFont, drawBrush3, drawPoint15)
+                gCanvas.DrawString("Sc-No-15 : " + Str(m_Score - 7000), drawFont, drawBrush3, drawPoint15)
                 drawPoint16 = New Point(1389 - 6 * (m_GameTime - Suu7001) + 400 + 61, 379)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-16 : " + Str(m_Score - 7500), drawFont, drawBrush3, drawPoint16)
+                gCanvas.DrawString("Sc-No-16 : " + Str(m_Score - 7500), drawFont, drawBrush3, drawPoint16)
                 drawPoint17 = New Point(1389 - 6 * (m_GameTime - Suu7001) + 400 + 61, 429)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-17 : " + Str(m_Score - 8000), drawFont, drawBrush3, drawPoint17)
+                gCanvas.DrawString("Sc-No-17 : " + Str(m_Score - 8000), drawFont, drawBrush3, drawPoint17)
                 drawPoint18 = New Point(1389 - 6 * (m_GameTime - Suu7001) + 400 + 61, 479)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-18 : " + Str(m_Score - 8500), drawFont, drawBrush3, drawPoint18)
+                gCanvas.DrawString("Sc-No-18 : " + Str(m_Score - 8500), drawFont, drawBrush3, drawPoint18)
                 drawPoint19 = New Point(1389 - 6 * (m_GameTime - Suu7001) + 400 + 61, 529)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-19 : " + Str(m_Score - 9000), drawFont, drawBrush3, drawPoint19)
+                gCanvas.DrawString("Sc-No-19 : " + Str(m_Score - 9000), drawFont, drawBrush3, drawPoint19)
                 drawPoint20 = New Point(1389 - 6 * (m_GameTime - Suu7001) + 400 + 61, 579)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-20 : " + Str(m_Score - 9500), drawFont, drawBrush3, drawPoint20)
+                gCanvas.DrawString("Sc-No-20 : " + Str(m_Score - 9500), drawFont, drawBrush3, drawPoint20)
                 drawPoint21 = New Point(1389 - 6 * (m_GameTime - Suu7001) + 800 + 61, 129)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-21 : " + Str(m_Score - 10000), drawFont, drawBrush3, drawPoint21)
+                gCanvas.DrawString("Sc-No-21 : " + Str(m_Score - 10000), drawFont, drawBrush3, drawPoint21)
                 drawPoint22 = New Point(1389 - 6 * (m_GameTime - Suu7001) + 800 + 61, ch_Teki1_1_V9_Val0_0_0_MAX)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-22 : " + Str(m_Score - 10500), drawFont, drawBrush3, drawPoint22)
+                gCanvas.DrawString("Sc-No-22 : " + Str(m_Score - 10500), drawFont, drawBrush3, drawPoint22)
                 drawPoint23 = New Point(1389 - 6 * (m_GameTime - Suu7001) + 800 + 61, 229)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-23 : " + Str(m_Score - 11000), drawFont, drawBrush3, drawPoint23)
+                gCanvas.DrawString("Sc-No-23 : " + Str(m_Score - 11000), drawFont, drawBrush3, drawPoint23)
                 drawPoint24 = New Point(1389 - 6 * (m_GameTime - Suu7001) + 800 + 61, 279)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-24 : " + Str(m_Score - 11500), drawFont, drawBrush3, drawPoint24)
+                gCanvas.DrawString("Sc-No-24 : " + Str(m_Score - 11500), drawFont, drawBrush3, drawPoint24)
                 drawPoint25 = New Point(1389 - 6 * (m_GameTime - Suu7001) + 800 + 61, 329)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-25 : " + Str(m_Score - 12000), drawFont, drawBrush3, drawPoint25)
+                gCanvas.DrawString("Sc-No-25 : " + Str(m_Score - 12000), drawFont, drawBrush3, drawPoint25)
                 drawPoint26 = New Point(1389 - 6 * (m_GameTime - Suu7001) + 800 + 61, 379)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-26 : " + Str(m_Score - 12500), drawFont, drawBrush3, drawPoint26)
+                gCanvas.DrawString("Sc-No-26 : " + Str(m_Score - 12500), drawFont, drawBrush3, drawPoint26)
                 drawPoint27 = New Point(1389 - 6 * (m_GameTime - Suu7001) + 800 + 61, 429)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-27 : " + Str(m_Score - 13000), drawFont, drawBrush3, drawPoint27)
+                gCanvas.DrawString("Sc-No-27 : " + Str(m_Score - 13000), drawFont, drawBrush3, drawPoint27)
                 drawPoint28 = New Point(1389 - 6 * (m_GameTime - Suu7001) + 800 + 61, 479)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-28 : " + Str(m_Score - 13500), drawFont, drawBrush3, drawPoint28)
+                gCanvas.DrawString("Sc-No-28 : " + Str(m_Score - 13500), drawFont, drawBrush3, drawPoint28)
                 drawPoint29 = New Point(1389 - 6 * (m_GameTime - Suu7001) + 800 + 61, 529)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-29 : " + Str(m_Score - 14000), drawFont, drawBrush3, drawPoint29)
+                gCanvas.DrawString("Sc-No-29 : " + Str(m_Score - 14000), drawFont, drawBrush3, drawPoint29)
                 drawPoint30 = New Point(1389 - 6 * (m_GameTime - Suu7001) + 800 + 61, 579)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-30 : " + Str(m_Score - 14500), drawFont, drawBrush3, drawPoint30)
+                gCanvas.DrawString("Sc-No-30 : " + Str(m_Score - 14500), drawFont, drawBrush3, drawPoint30)
+                drawFont.Dispose() : drawBrush3.Dispose()
                 ' Only m_Jiki_No = 1 draws the character picture; any other value leaves the area
                 ' right of the third column empty.
                 If m_Jiki_No = 1 Then
                     ' Placed at edge + 1200, y 60, at its full 270x600 size unscaled, so it spans
                     ' y 60 to 660, past the last panel row which ends at 610.
-                    Graphics.FromImage(CanvasWork).DrawImage(PicLayerCg14_1.Image,
+                    gCanvas.DrawImage(PicLayerCg14_1.Image,
                         New Rectangle(New Point(1389 - 6 * (m_GameTime - Suu7001) + 800 + 400, 60), New Size(270, 600)),
                         New Rectangle(New Point(0, 0), New Size(270, 600)), GraphicsUnit.Pixel)
                 End If
             End If
         End If
+        End Using
     End Sub
 
     ''' <summary>
@@ -249,6 +252,7 @@ Partial Public Class Form1
     ''' m_Kz_Staff_Roll_On is exactly 1. The same ImageCg1 is used for every entry.
     ''' </summary>
     Private Sub Draw_Kz_Stf1_0(ByVal CanvasWork As Bitmap, ByVal ImageCg1 As Image)
+        Using gCanvas As Graphics = Graphics.FromImage(CanvasWork)
         Dim Loop1 As Integer
         If m_Kz_Staff_Roll_On = 1 Then
             For Loop1 = 0 To 12
@@ -259,7 +263,7 @@ Partial Public Class Form1
                     ' Each Rnd.Next(20) gives 0 to 19, so the difference of two calls moves the
                     ' picture -19 to +19 pixels, independently on x and y and afresh every frame.
                     ' The fixed offsets add up to Px - 174 and Py + 160 * Loop1 - 45.
-                    Graphics.FromImage(CanvasWork).DrawImage(ImageCg1, ch_StaffRoll1_1_Px - 177 - 31 +
+                    gCanvas.DrawImage(ImageCg1, ch_StaffRoll1_1_Px - 177 - 31 +
                              34 + Rnd.Next(20) -
                              Rnd.Next(20), ch_StaffRoll1_1_Py + 160 * Loop1 +
                              -54 + 6 + 3 + Rnd.Next(20) -
@@ -268,13 +272,14 @@ Partial Public Class Form1
                     ' Steady entries sit where shaking ones would without jitter, but are scaled
                     ' to 422x114 instead of 360x120, so an entry changes size as it enters or
                     ' leaves the shaking band.
-                    Graphics.FromImage(CanvasWork).DrawImage(ImageCg1, ch_StaffRoll1_1_Px - 177 - 31 +
+                    gCanvas.DrawImage(ImageCg1, ch_StaffRoll1_1_Px - 177 - 31 +
                              34, ch_StaffRoll1_1_Py + 160 * Loop1 +
                              -54 + 6 + 3, 422, 114)
                 End If
             Next
 
         End If
+        End Using
     End Sub
 
     ''' <summary>

@@ -31,6 +31,7 @@ Partial Public Class Form1
     ''' y is in 160..320, so the shaking follows one line at a time as the roll scrolls up.
     ''' </summary>
     Private Sub Draw_Ptn_StaffRoll1_1_1(CanvasWork As System.Drawing.Bitmap, ByVal YMC_Color As Color)
+        Using gCanvas As Graphics = Graphics.FromImage(CanvasWork)
         ' Create font and brush.
         Dim drawFont As New Font("Geneva", 11, FontStyle.Bold)
         Dim drawFont2 As New Font("Geneva", 12, FontStyle.Bold)
@@ -40,57 +41,57 @@ Partial Public Class Form1
             ' Create point for upper-left corner of drawing.
             Dim drawPoint As New Point(ch_StaffRoll1_1_Px + Rnd.Next(10) - Rnd.Next(10), ch_StaffRoll1_1_Py + Rnd.Next(10) - Rnd.Next(10))
             ' Draw string to screen.
-            Graphics.FromImage(CanvasWork).DrawString("STAFF ROLL", drawFont, drawBrush, drawPoint)
+            gCanvas.DrawString("STAFF ROLL", drawFont, drawBrush, drawPoint)
         Else
             ' Outside its band a line is drawn at its exact position, so it stays readable while
             ' it scrolls.
             Dim drawPoint As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py)
             ' Draw string to screen.
-            Graphics.FromImage(CanvasWork).DrawString("STAFF ROLL", drawFont, drawBrush, drawPoint)
+            gCanvas.DrawString("STAFF ROLL", drawFont, drawBrush, drawPoint)
         End If
 
         If ch_StaffRoll1_1_Py >= 0 And ch_StaffRoll1_1_Py <= 160 Then
             ' Create point for upper-left corner of drawing.
             Dim drawPoint As New Point(ch_StaffRoll1_1_Px + Rnd.Next(10) - Rnd.Next(10), ch_StaffRoll1_1_Py + 160 + Rnd.Next(10) - Rnd.Next(10))
             ' Draw string to screen.
-            Graphics.FromImage(CanvasWork).DrawString("Programing   J. Sample", drawFont, drawBrush, drawPoint)
+            gCanvas.DrawString("Programing   J. Sample", drawFont, drawBrush, drawPoint)
         Else
             Dim drawPoint As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 160)
             ' Draw string to screen.
-            Graphics.FromImage(CanvasWork).DrawString("Programing   J. Sample", drawFont, drawBrush, drawPoint)
+            gCanvas.DrawString("Programing   J. Sample", drawFont, drawBrush, drawPoint)
         End If
 
         If ch_StaffRoll1_1_Py >= -160 And ch_StaffRoll1_1_Py <= 0 Then
             ' Create point for upper-left corner of drawing.
             Dim drawPoint As New Point(ch_StaffRoll1_1_Px + Rnd.Next(10) - Rnd.Next(10), ch_StaffRoll1_1_Py + 320 + Rnd.Next(10) - Rnd.Next(10))
             ' Draw string to screen.
-            Graphics.FromImage(CanvasWork).DrawString("CG   Jun Sample", drawFont, drawBrush, drawPoint)
+            gCanvas.DrawString("CG   Jun Sample", drawFont, drawBrush, drawPoint)
         Else
             Dim drawPoint As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 320)
             ' Draw string to screen.
-            Graphics.FromImage(CanvasWork).DrawString("CG   Jun Sample", drawFont, drawBrush, drawPoint)
+            gCanvas.DrawString("CG   Jun Sample", drawFont, drawBrush, drawPoint)
         End If
 
         If ch_StaffRoll1_1_Py >= -320 And ch_StaffRoll1_1_Py <= -160 Then
             ' Create point for upper-left corner of drawing.
             Dim drawPoint As New Point(ch_StaffRoll1_1_Px + Rnd.Next(10) - Rnd.Next(10), ch_StaffRoll1_1_Py + 480 + Rnd.Next(10) - Rnd.Next(10))
             ' Draw string to screen.
-            Graphics.FromImage(CanvasWork).DrawString("BGM  Mika Tone", drawFont, drawBrush, drawPoint)
+            gCanvas.DrawString("BGM  Mika Tone", drawFont, drawBrush, drawPoint)
         Else
             Dim drawPoint As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 480)
             ' Draw string to screen.
-            Graphics.FromImage(CanvasWork).DrawString("BGM  Mika Tone", drawFont, drawBrush, drawPoint)
+            gCanvas.DrawString("BGM  Mika Tone", drawFont, drawBrush, drawPoint)
         End If
 
         If ch_StaffRoll1_1_Py >= -480 And ch_StaffRoll1_1_Py <= -320 Then
             ' Create point for upper-left corner of drawing.
             Dim drawPoint As New Point(ch_StaffRoll1_1_Px + Rnd.Next(10) - Rnd.Next(10), ch_StaffRoll1_1_Py + 640 + Rnd.Next(10) - Rnd.Next(10))
             ' Draw string to screen.
-            Graphics.FromImage(CanvasWork).DrawString("Produce  Ken Beam", drawFont, drawBrush, drawPoint)
+            gCanvas.DrawString("Produce  Ken Beam", drawFont, drawBrush, drawPoint)
         Else
             Dim drawPoint As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 640)
             ' Draw string to screen.
-            Graphics.FromImage(CanvasWork).DrawString("Produce  Ken Beam", drawFont, drawBrush, drawPoint)
+            gCanvas.DrawString("Produce  Ken Beam", drawFont, drawBrush, drawPoint)
         End If
 
 
@@ -98,11 +99,11 @@ Partial Public Class Form1
             ' Create point for upper-left corner of drawing.
             Dim drawPoint As New Point(ch_StaffRoll1_1_Px + Rnd.Next(10) - Rnd.Next(10), ch_StaffRoll1_1_Py + 800 + Rnd.Next(10) - Rnd.Next(10))
             ' Draw string to screen.
-            Graphics.FromImage(CanvasWork).DrawString("Text  Tomo", drawFont, drawBrush, drawPoint)
+            gCanvas.DrawString("Text  Tomo", drawFont, drawBrush, drawPoint)
         Else
             Dim drawPoint As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 800)
             ' Draw string to screen.
-            Graphics.FromImage(CanvasWork).DrawString("Text  Tomo", drawFont, drawBrush, drawPoint)
+            gCanvas.DrawString("Text  Tomo", drawFont, drawBrush, drawPoint)
         End If
 
 
@@ -110,66 +111,66 @@ Partial Public Class Form1
             ' Create point for upper-left corner of drawing.
             Dim drawPoint As New Point(ch_StaffRoll1_1_Px + Rnd.Next(10) - Rnd.Next(10), ch_StaffRoll1_1_Py + 960 + Rnd.Next(10) - Rnd.Next(10))
             ' Draw string to screen.
-            Graphics.FromImage(CanvasWork).DrawString("Test Play   Sora Wing", drawFont, drawBrush, drawPoint)
+            gCanvas.DrawString("Test Play   Sora Wing", drawFont, drawBrush, drawPoint)
         Else
             Dim drawPoint As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 960)
             ' Draw string to screen.
-            Graphics.FromImage(CanvasWork).DrawString("Test Play   Sora Wing", drawFont, drawBrush, drawPoint)
+            gCanvas.DrawString("Test Play   Sora Wing", drawFont, drawBrush, drawPoint)
         End If
 
         If ch_StaffRoll1_1_Py >= -960 And ch_StaffRoll1_1_Py <= -800 Then
             ' Create point for upper-left corner of drawing.
             Dim drawPoint As New Point(ch_StaffRoll1_1_Px + Rnd.Next(10) - Rnd.Next(10), ch_StaffRoll1_1_Py + 1120 + Rnd.Next(10) - Rnd.Next(10))
             ' Draw string to screen.
-            Graphics.FromImage(CanvasWork).DrawString("Hp  FENNEFEN GAME WORLD", drawFont, drawBrush, drawPoint)
+            gCanvas.DrawString("Hp  FENNEFEN GAME WORLD", drawFont, drawBrush, drawPoint)
         Else
             Dim drawPoint As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 1120)
             ' Draw string to screen.
-            Graphics.FromImage(CanvasWork).DrawString("Hp  FENNEFEN GAME WORLD", drawFont, drawBrush, drawPoint)
+            gCanvas.DrawString("Hp  FENNEFEN GAME WORLD", drawFont, drawBrush, drawPoint)
         End If
 
         If ch_StaffRoll1_1_Py >= -1120 And ch_StaffRoll1_1_Py <= -960 Then
             ' Create point for upper-left corner of drawing.
             Dim drawPoint As New Point(ch_StaffRoll1_1_Px + Rnd.Next(10) - Rnd.Next(10), ch_StaffRoll1_1_Py + 1280 + Rnd.Next(10) - Rnd.Next(10))
             ' Draw string to screen.
-            Graphics.FromImage(CanvasWork).DrawString("Hp  FENNEFEN STG COM", drawFont, drawBrush, drawPoint)
+            gCanvas.DrawString("Hp  FENNEFEN STG COM", drawFont, drawBrush, drawPoint)
         Else
             Dim drawPoint As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 1280)
             ' Draw string to screen.
-            Graphics.FromImage(CanvasWork).DrawString("Hp  FENNEFEN STG COM", drawFont, drawBrush, drawPoint)
+            gCanvas.DrawString("Hp  FENNEFEN STG COM", drawFont, drawBrush, drawPoint)
         End If
 
         If ch_StaffRoll1_1_Py >= -1280 And ch_StaffRoll1_1_Py <= -1120 Then
             ' Create point for upper-left corner of drawing.
             Dim drawPoint As New Point(ch_StaffRoll1_1_Px + Rnd.Next(10) - Rnd.Next(10), ch_StaffRoll1_1_Py + 1440 + Rnd.Next(10) - Rnd.Next(10))
             ' Draw string to screen.
-            Graphics.FromImage(CanvasWork).DrawString("Hp  ONLINE SORA WING RHYTHM", drawFont, drawBrush, drawPoint)
+            gCanvas.DrawString("Hp  ONLINE SORA WING RHYTHM", drawFont, drawBrush, drawPoint)
         Else
             Dim drawPoint As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 1440)
             ' Draw string to screen.
-            Graphics.FromImage(CanvasWork).DrawString("Hp  ONLINE SORA WING RHYTHM", drawFont, drawBrush, drawPoint)
+            gCanvas.DrawString("Hp  ONLINE SORA WING RHYTHM", drawFont, drawBrush, drawPoint)
         End If
 
         If ch_StaffRoll1_1_Py >= -1440 And ch_StaffRoll1_1_Py <= -1280 Then
             ' Create point for upper-left corner of drawing.
             Dim drawPoint As New Point(ch_StaffRoll1_1_Px + Rnd.Next(10) - Rnd.Next(10), ch_StaffRoll1_1_Py + 1600 + Rnd.Next(10) - Rnd.Next(10))
             ' Draw string to screen.
-            Graphics.FromImage(CanvasWork).DrawString("Blog  FENNEFEN BLOG", drawFont, drawBrush, drawPoint)
+            gCanvas.DrawString("Blog  FENNEFEN BLOG", drawFont, drawBrush, drawPoint)
         Else
             Dim drawPoint As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 1600)
             ' Draw string to screen.
-            Graphics.FromImage(CanvasWork).DrawString("Blog  FENNEFEN BLOG", drawFont, drawBrush, drawPoint)
+            gCanvas.DrawString("Blog  FENNEFEN BLOG", drawFont, drawBrush, drawPoint)
         End If
 
         If ch_StaffRoll1_1_Py >= -1600 And ch_StaffRoll1_1_Py <= -1440 Then
             ' Create point for upper-left corner of drawing.
             Dim drawPoint As New Point(ch_StaffRoll1_1_Px + Rnd.Next(10) - Rnd.Next(10), ch_StaffRoll1_1_Py + 1760 + Rnd.Next(10) - Rnd.Next(10))
             ' Draw string to screen.
-            Graphics.FromImage(CanvasWork).DrawString("Ci-en  FENNEFEN", drawFont, drawBrush, drawPoint)
+            gCanvas.DrawString("Ci-en  FENNEFEN", drawFont, drawBrush, drawPoint)
         Else
             Dim drawPoint As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 1760)
             ' Draw string to screen.
-            Graphics.FromImage(CanvasWork).DrawString("Ci-en  FENNEFEN", drawFont, drawBrush, drawPoint)
+            gCanvas.DrawString("Ci-en  FENNEFEN", drawFont, drawBrush, drawPoint)
         End If
 
 
@@ -177,13 +178,15 @@ Partial Public Class Form1
             ' Create point for upper-left corner of drawing.
             Dim drawPoint As New Point(ch_StaffRoll1_1_Px + Rnd.Next(10) - Rnd.Next(10), ch_StaffRoll1_1_Py + 1920 + Rnd.Next(10) - Rnd.Next(10))
             ' Draw string to screen.
-            Graphics.FromImage(CanvasWork).DrawString("(c)2025  FENNEFEN", drawFont, drawBrush, drawPoint)
+            gCanvas.DrawString("(c)2025  FENNEFEN", drawFont, drawBrush, drawPoint)
         Else
             Dim drawPoint As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 1920)
             ' Draw string to screen.
-            Graphics.FromImage(CanvasWork).DrawString("(c)2025  FENNEFEN", drawFont, drawBrush, drawPoint)
+            gCanvas.DrawString("(c)2025  FENNEFEN", drawFont, drawBrush, drawPoint)
         End If
+        drawFont.Dispose() : drawFont2.Dispose() : drawBrush.Dispose()
 
+        End Using
     End Sub
 
 
@@ -245,20 +248,22 @@ Partial Public Class Form1
     ''' half the matching size change.
     ''' </summary>
     Private Sub DisplayGameOverCG_Ptn1_1_1(CanvasWork As System.Drawing.Bitmap, Img As Image)
+        Using gCanvas As Graphics = Graphics.FromImage(CanvasWork)
         If ch_GameOver_Scnt >= 41 And ch_GameOver_Scnt <= 70 Then
             ' At count 70 the size is 13.3 * 29 = 385.7 by 6.6 * 29 = 191.4, just short of the
             ' held 400 x 200.
-            Graphics.FromImage(CanvasWork).DrawImage(Img, 640 - 6.65F * (ch_GameOver_Scnt - 41), 360 - 3.3F * (ch_GameOver_Scnt - 41), 13.3F * (ch_GameOver_Scnt - 41), 6.6F * (ch_GameOver_Scnt - 41))
+            gCanvas.DrawImage(Img, 640 - 6.65F * (ch_GameOver_Scnt - 41), 360 - 3.3F * (ch_GameOver_Scnt - 41), 13.3F * (ch_GameOver_Scnt - 41), 6.6F * (ch_GameOver_Scnt - 41))
         End If
         If ch_GameOver_Scnt >= 71 And ch_GameOver_Scnt <= 150 Then
-            Graphics.FromImage(CanvasWork).DrawImage(Img, 440, 260, 400, 200)
+            gCanvas.DrawImage(Img, 440, 260, 400, 200)
         End If
         If ch_GameOver_Scnt >= 151 And ch_GameOver_Scnt <= 180 Then
             ' At count 180 the image is still 400 - 385.7 = 14.3 by 200 - 191.4 = 8.6. It
             ' disappears at 181 because no branch draws it after that.
-            Graphics.FromImage(CanvasWork).DrawImage(Img, 440 + 6.65F * (ch_GameOver_Scnt - 151), 260 + 3.3F * (ch_GameOver_Scnt - 151), 400 - 13.3F * (ch_GameOver_Scnt - 151), 200 - 6.6F * (ch_GameOver_Scnt - 151))
+            gCanvas.DrawImage(Img, 440 + 6.65F * (ch_GameOver_Scnt - 151), 260 + 3.3F * (ch_GameOver_Scnt - 151), 400 - 13.3F * (ch_GameOver_Scnt - 151), 200 - 6.6F * (ch_GameOver_Scnt - 151))
         End If
 
+        End Using
     End Sub
 
 
@@ -268,6 +273,7 @@ Partial Public Class Form1
     ''' more.
     ''' </summary>
     Private Sub DisplayGameOver1_1_1(CanvasWork As System.Drawing.Bitmap)
+        Using gCanvas As Graphics = Graphics.FromImage(CanvasWork)
         If ch_Jiki1_1_Active >= 2 Then
             ch_GameOver_Scnt = ch_GameOver_Scnt + 1
             If ch_GameOver_Scnt >= 1 And ch_GameOver_Scnt <= 40 Then
@@ -276,7 +282,8 @@ Partial Public Class Form1
                 ' The text shakes by -9..+9 pixels per axis during counts 1..40, before the image
                 ' takes over.
                 Dim drawPoint As New Point(530 + Rnd.Next(10) - Rnd.Next(10), 300 + Rnd.Next(10) - Rnd.Next(10))
-                Graphics.FromImage(CanvasWork).DrawString("GAME OVER", drawFont, drawBrush, drawPoint)
+                gCanvas.DrawString("GAME OVER", drawFont, drawBrush, drawPoint)
+                drawFont.Dispose() : drawBrush.Dispose()
             End If
             If m_Jiki_No = 1 Then
                 DisplayGameOverCG_Ptn1_1_1(CanvasWork, PicTx1_GameOver00.Image)
@@ -293,6 +300,7 @@ Partial Public Class Form1
         End If
 
 
+        End Using
     End Sub
 
 
@@ -302,12 +310,13 @@ Partial Public Class Form1
     ''' ImageCg2 holds until r 164 and then spins out by r 200.
     ''' </summary>
     Private Sub DisplayCdCg1_1_1(CanvasWork As System.Drawing.Bitmap, ImageCg1 As Image, ImageCg2 As Image, Suu200 As Integer, M_St As Integer)
+        Using gCanvas As Graphics = Graphics.FromImage(CanvasWork)
 
         ' ImageCg2 is drawn before any ImageCg1 step, so ImageCg1 covers it until ImageCg1 slides
         ' off. At r = 164 this block and the spin-out both draw, but the spin angle is 0 and the
         ' size is the full 600, so the two draws coincide.
         If m_GameTime >= (1 + Suu200 + 36) And m_GameTime <= (1 + Suu200 + 163) Then
-            Graphics.FromImage(CanvasWork).DrawImage(ImageCg2, 340, 60, 600, 600)
+            gCanvas.DrawImage(ImageCg2, 340, 60, 600, 600)
         End If
 
         If m_GameTime >= (100 + Suu200 + 64) And m_GameTime <= (Suu200 + 200) Then
@@ -318,10 +327,11 @@ Partial Public Class Form1
             mat.RotateAt(-10 * (m_GameTime - (1 + Suu200 + 163)), New Point(640, 360))
 
             canvas = Graphics.FromImage(CanvasWork)
-            ' The rotation belongs to this Graphics object only. Every other draw here makes its
-            ' own Graphics from the bitmap, so it is not rotated.
+            ' The rotation belongs to this Graphics object only. Every other draw here goes
+            ' through gCanvas, so it is not rotated.
             canvas.Transform = mat
             canvas.DrawImage(ImageCg2, 340 + 8.3F * (m_GameTime - (1 + Suu200 + 163)), 60 + 8.3F * (m_GameTime - (1 + Suu200 + 163)), 600 - 16.6F * (m_GameTime - (1 + Suu200 + 163)), 600 - 16.6F * (m_GameTime - (1 + Suu200 + 163)))
+            canvas.Dispose() : mat.Dispose()
         End If
 
         If m_GameTime >= (1 + Suu200) And m_GameTime <= (Suu200 + 36) Then
@@ -333,10 +343,11 @@ Partial Public Class Form1
             ' At r = 36 the size is 16.6 * 35 = 581 square, centred on (640, 360) like the held
             ' 600 x 600 image at (340, 60).
             canvas.DrawImage(ImageCg1, 640 - 8.3F * (m_GameTime - (1 + Suu200)), 360 - 8.3F * (m_GameTime - (1 + Suu200)), 16.6F * (m_GameTime - (1 + Suu200)), 16.6F * (m_GameTime - (1 + Suu200)))
+            canvas.Dispose() : mat.Dispose()
         End If
 
         If m_GameTime >= (1 + Suu200 + 36) And m_GameTime <= (Suu200 + 50) Then
-            Graphics.FromImage(CanvasWork).DrawImage(ImageCg1, 340, 60, 600, 600)
+            gCanvas.DrawImage(ImageCg1, 340, 60, 600, 600)
         End If
 
         ' M_St sets the direction: 0 is left at 70 pixels per frame, 1 is up at 50, 2 is right at
@@ -344,19 +355,20 @@ Partial Public Class Form1
         ' slide has moved 70 * 19 = 1330 pixels.
         If m_GameTime >= (1 + Suu200 + 50) And m_GameTime <= (Suu200 + 70) Then
             If M_St = 0 Then
-                Graphics.FromImage(CanvasWork).DrawImage(ImageCg1, 340 - 70 * (m_GameTime - (1 + Suu200 + 50)), 60, 600, 600)
+                gCanvas.DrawImage(ImageCg1, 340 - 70 * (m_GameTime - (1 + Suu200 + 50)), 60, 600, 600)
             End If
             If M_St = 1 Then
-                Graphics.FromImage(CanvasWork).DrawImage(ImageCg1, 340, 60 - 50 * (m_GameTime - (1 + Suu200 + 50)), 600, 600)
+                gCanvas.DrawImage(ImageCg1, 340, 60 - 50 * (m_GameTime - (1 + Suu200 + 50)), 600, 600)
             End If
             If M_St = 2 Then
-                Graphics.FromImage(CanvasWork).DrawImage(ImageCg1, 340 + 70 * (m_GameTime - (1 + Suu200 + 50)), 60, 600, 600)
+                gCanvas.DrawImage(ImageCg1, 340 + 70 * (m_GameTime - (1 + Suu200 + 50)), 60, 600, 600)
             End If
             If M_St = 3 Then
-                Graphics.FromImage(CanvasWork).DrawImage(ImageCg1, 340, 60 + 50 * (m_GameTime - (1 + Suu200 + 50)), 600, 600)
+                gCanvas.DrawImage(ImageCg1, 340, 60 + 50 * (m_GameTime - (1 + Suu200 + 50)), 600, 600)
             End If
         End If
 
+        End Using
     End Sub
 
     ''' <summary>
@@ -455,6 +467,7 @@ Partial Public Class Form1
     ''' frames. Outside that window it draws nothing, so callers may call it every frame.
     ''' </summary>
     Private Sub Draw_2DTextCg1_1_1(CanvasWork As System.Drawing.Bitmap, ImageCg As Image, ByVal Suu200 As Integer)
+        Using gCanvas As Graphics = Graphics.FromImage(CanvasWork)
 
 
         If m_GameTime >= (1 + Suu200) And m_GameTime <= (Suu200 + 36) Then
@@ -469,10 +482,11 @@ Partial Public Class Form1
             ' At the last growing frame the size is 11.1 * 35 = 388.5 by 5.5 * 35 = 192.5. Halving
             ' these gives the 5.55 and 2.75 offsets that keep the image centred.
             canvas.DrawImage(ImageCg, 640 - 5.55F * (m_GameTime - (1 + Suu200)), 360 - 2.75F * (m_GameTime - (1 + Suu200)), 11.1F * (m_GameTime - (1 + Suu200)), 5.5F * (m_GameTime - (1 + Suu200)))
+            canvas.Dispose() : mat.Dispose()
         End If
 
         If m_GameTime >= (37 + Suu200) And m_GameTime <= (163 + Suu200) Then
-            Graphics.FromImage(CanvasWork).DrawImage(ImageCg, 440, 260, 400, 200)
+            gCanvas.DrawImage(ImageCg, 440, 260, 400, 200)
         End If
 
         If m_GameTime >= (164 + Suu200) And m_GameTime <= (200 + Suu200) Then
@@ -484,9 +498,11 @@ Partial Public Class Form1
             ' At Suu200 + 200 the size is 400 - 399.6 = 0.4 by 200 - 198 = 2, and the angle has
             ' reached -360 degrees.
             canvas.DrawImage(ImageCg, 440 + 5.55F * (m_GameTime - (164 + Suu200)), 260 + 2.75F * (m_GameTime - (164 + Suu200)), 400 - 11.1F * (m_GameTime - (164 + Suu200)), 200 - 5.5F * (m_GameTime - (164 + Suu200)))
+            canvas.Dispose() : mat.Dispose()
 
         End If
 
+        End Using
     End Sub
 
     Public Sub DisplayThankYou1_1_1(CanvasWork As System.Drawing.Bitmap)

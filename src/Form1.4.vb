@@ -11,7 +11,7 @@ Partial Public Class Form1
 	''' DisplayBack1_0_0_O_B04, with a layer 5 taken from PicBack1_2 added.
 	''' </summary>
 	Private Sub DisplayBack1_0_0_O_B02(ByVal CanvasWork As Bitmap)
-		Dim G As System.Drawing.Graphics
+		Using G As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
 		Dim c As Integer
 		
 		If m_Back_No = 1 Then
@@ -23,76 +23,54 @@ Partial Public Class Form1
 				For c = 0 To 5
 					
 					If c = 0 Then
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						' Each strip is drawn twice, at Px and at Px + 1280. While Px stays in
 						' -1280..0 the two copies join with no gap. Source and destination sizes
 						' match, so the copy is 1:1 with no scaling.
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c), ch_Back1_0_0_O_B00_Py(c) + 172 + 43 + 43 + 73), New System.Drawing.Size(B1280, 62)), New Rectangle(New Point(0, 331), New Size(B1280, 62)), GraphicsUnit.Pixel)
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c) + B1280, ch_Back1_0_0_O_B00_Py(c) + 172 + 43 + 43 + 73), New System.Drawing.Size(B1280, 62)), New Rectangle(New Point(0, 331), New Size(B1280, 62)), GraphicsUnit.Pixel)
 					End If
 					
 					If c = 1 Then
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c), ch_Back1_0_0_O_B00_Py(c) + 172 + 43 + 43), New System.Drawing.Size(B1280, 73)), New Rectangle(New Point(0, 258), New Size(B1280, 73)), GraphicsUnit.Pixel)
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c) + B1280, ch_Back1_0_0_O_B00_Py(c) + 172 + 43 + 43), New System.Drawing.Size(B1280, 73)), New Rectangle(New Point(0, 258), New Size(B1280, 73)), GraphicsUnit.Pixel)
 						
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c), ch_Back1_0_0_O_B00_Py(c) + 172 + 43 + 43 + 73 + 58), New System.Drawing.Size(B1280, 73)), New Rectangle(New Point(0, 389), New Size(B1280, 73)), GraphicsUnit.Pixel)
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c) + B1280, ch_Back1_0_0_O_B00_Py(c) + 172 + 43 + 43 + 73 + 58), New System.Drawing.Size(B1280, 73)), New Rectangle(New Point(0, 389), New Size(B1280, 73)), GraphicsUnit.Pixel)
 					End If
 					
 					If c = 2 Then
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c), ch_Back1_0_0_O_B00_Py(c) + 172 + 43), New System.Drawing.Size(B1280, 45)), New Rectangle(New Point(0, 215), New Size(B1280, 45)), GraphicsUnit.Pixel)
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c) + B1280, ch_Back1_0_0_O_B00_Py(c) + 172 + 43), New System.Drawing.Size(B1280, 45)), New Rectangle(New Point(0, 215), New Size(B1280, 45)), GraphicsUnit.Pixel)
 						
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						' 258 + 376 - 172 = 462, the same y as the source band.
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c), ch_Back1_0_0_O_B00_Py(c) + 172 + 43 + 43 + 376 - 43 - 43 - 43 - 43), New System.Drawing.Size(B1280, 44)), New Rectangle(New Point(0, 462), New Size(B1280, 44)), GraphicsUnit.Pixel)
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c) + B1280, ch_Back1_0_0_O_B00_Py(c) + 172 + 43 + 43 + 376 - 43 - 43 - 43 - 43), New System.Drawing.Size(B1280, 44)), New Rectangle(New Point(0, 462), New Size(B1280, 44)), GraphicsUnit.Pixel)
 					End If
 					
 					If c = 3 Then
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c), ch_Back1_0_0_O_B00_Py(c) + 172), New System.Drawing.Size(B1280, 43)), New Rectangle(New Point(0, 172), New Size(B1280, 43)), GraphicsUnit.Pixel)
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c) + B1280, ch_Back1_0_0_O_B00_Py(c) + 172), New System.Drawing.Size(B1280, 43)), New Rectangle(New Point(0, 172), New Size(B1280, 43)), GraphicsUnit.Pixel)
 						
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						' 376 + 172 - 42 = 506, the same y as the source band.
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c), ch_Back1_0_0_O_B00_Py(c) + 376 + 172 - 42), New System.Drawing.Size(B1280, 42)), New Rectangle(New Point(0, 506), New Size(B1280, 42)), GraphicsUnit.Pixel)
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c) + B1280, ch_Back1_0_0_O_B00_Py(c) + 376 + 172 - 42), New System.Drawing.Size(B1280, 42)), New Rectangle(New Point(0, 506), New Size(B1280, 42)), GraphicsUnit.Pixel)
 					End If
 					
 					
 					
 					If c = 4 Then
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c), ch_Back1_0_0_O_B00_Py(c)), New System.Drawing.Size(B1280, 175)), New Rectangle(New Point(0, 0), New Size(B1280, 175)), GraphicsUnit.Pixel)
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c) + B1280, ch_Back1_0_0_O_B00_Py(c)), New System.Drawing.Size(B1280, 175)), New Rectangle(New Point(0, 0), New Size(B1280, 175)), GraphicsUnit.Pixel)
 						
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c), ch_Back1_0_0_O_B00_Py(c) + 377 + 171), New System.Drawing.Size(B1280, 174)), New Rectangle(New Point(0, 548), New Size(B1280, 174)), GraphicsUnit.Pixel)
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c) + B1280, ch_Back1_0_0_O_B00_Py(c) + 377 + 171), New System.Drawing.Size(B1280, 174)), New Rectangle(New Point(0, 548), New Size(B1280, 174)), GraphicsUnit.Pixel)
 					End If
 					
 					If c = 5 Then
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_2.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c), ch_Back1_0_0_O_B00_Py(c)), New System.Drawing.Size(B1280, 174)), New Rectangle(New Point(0, 0), New Size(B1280, 174)), GraphicsUnit.Pixel)
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_2.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c) + B1280, ch_Back1_0_0_O_B00_Py(c)), New System.Drawing.Size(B1280, 174)), New Rectangle(New Point(0, 0), New Size(B1280, 174)), GraphicsUnit.Pixel)
 						
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_2.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c), ch_Back1_0_0_O_B00_Py(c) + 377 + 171), New System.Drawing.Size(B1280, 174)), New Rectangle(New Point(0, 548), New Size(B1280, 174)), GraphicsUnit.Pixel)
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_2.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c) + B1280, ch_Back1_0_0_O_B00_Py(c) + 377 + 171), New System.Drawing.Size(B1280, 174)), New Rectangle(New Point(0, 548), New Size(B1280, 174)), GraphicsUnit.Pixel)
 					End If
 					
@@ -100,6 +78,7 @@ Partial Public Class Form1
 				
 			End If
 		End If
+		End Using
 	End Sub
 	
 	
@@ -166,7 +145,7 @@ Partial Public Class Form1
 	
 	
 	Private Sub DisplayBack1_0_0_O_B03(ByVal CanvasWork As Bitmap)
-		Dim G As System.Drawing.Graphics
+		Using G As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
 		
 		If m_Back_No = 1 Then
 			If m_Haikei_No = 3 Or m_Haikei_No = 4 Then
@@ -174,13 +153,11 @@ Partial Public Class Form1
 				' and after 20000 it is not drawn at all.
 				If m_GameTime >= 1 + 200 And m_GameTime <= 20000 Then
 					
-					G = System.Drawing.Graphics.FromImage(CanvasWork)
 					' The four bands split around y = 360 (plus Py). Rt1_2 pushes the upper pair
 					' up and the lower pair down. With Rt1_2 = 0 the upper pair ends at 359 and
 					' the lower pair starts at 361. With Rt1_2 = 186 they sit at 173 and 547,
 					' leaving a 374-pixel opening.
 					G.DrawImage(PicBack1_2.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(5), ch_Back1_0_0_O_B00_Py(5) + 360 - 174 - 174 - ch_Back1_0_0_O_B00_Rt1_2(5) + 1), New System.Drawing.Size(B1280, 174)), New Rectangle(New Point(0, 548), New Size(B1280, 174)), GraphicsUnit.Pixel)
-					G = System.Drawing.Graphics.FromImage(CanvasWork)
 					G.DrawImage(PicBack1_2.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(5) + B1280, ch_Back1_0_0_O_B00_Py(5) + 360 - 174 - 174 - ch_Back1_0_0_O_B00_Rt1_2(5) + 1), New System.Drawing.Size(B1280, 174)), New Rectangle(New Point(0, 548), New Size(B1280, 174)), GraphicsUnit.Pixel)
 					
 					
@@ -188,28 +165,23 @@ Partial Public Class Form1
 					' Each band overlaps its neighbour by 2 pixels: 185 against 13 + 174 = 187
 					' above, 533 against 361 + 174 = 535 below. The band drawn later covers the
 					' overlap, so the draw order decides which pixels show.
-					G = System.Drawing.Graphics.FromImage(CanvasWork)
 					G.DrawImage(PicBack1_2.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(5), ch_Back1_0_0_O_B00_Py(5) + 360 - 174 - ch_Back1_0_0_O_B00_Rt1_2(5) - 1), New System.Drawing.Size(B1280, 174)), New Rectangle(New Point(0, 0), New Size(B1280, 174)), GraphicsUnit.Pixel)
-					G = System.Drawing.Graphics.FromImage(CanvasWork)
 					G.DrawImage(PicBack1_2.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(5) + B1280, ch_Back1_0_0_O_B00_Py(5) + 360 - 174 - ch_Back1_0_0_O_B00_Rt1_2(5) - 1), New System.Drawing.Size(B1280, 174)), New Rectangle(New Point(0, 0), New Size(B1280, 174)), GraphicsUnit.Pixel)
 					
-					G = System.Drawing.Graphics.FromImage(CanvasWork)
 					G.DrawImage(PicBack1_2.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(5), ch_Back1_0_0_O_B00_Py(5) + 360 + ch_Back1_0_0_O_B00_Rt1_2(5) + 1), New System.Drawing.Size(B1280, 174)), New Rectangle(New Point(0, 548), New Size(B1280, 174)), GraphicsUnit.Pixel)
-					G = System.Drawing.Graphics.FromImage(CanvasWork)
 					G.DrawImage(PicBack1_2.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(5) + B1280, ch_Back1_0_0_O_B00_Py(5) + 360 + ch_Back1_0_0_O_B00_Rt1_2(5) + 1), New System.Drawing.Size(B1280, 174)), New Rectangle(New Point(0, 548), New Size(B1280, 174)), GraphicsUnit.Pixel)
 					
-					G = System.Drawing.Graphics.FromImage(CanvasWork)
 					G.DrawImage(PicBack1_2.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(5), ch_Back1_0_0_O_B00_Py(5) + 360 + 174 + ch_Back1_0_0_O_B00_Rt1_2(5) - 1), New System.Drawing.Size(B1280, 174)), New Rectangle(New Point(0, 0), New Size(B1280, 174)), GraphicsUnit.Pixel)
-					G = System.Drawing.Graphics.FromImage(CanvasWork)
 					G.DrawImage(PicBack1_2.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(5) + B1280, ch_Back1_0_0_O_B00_Py(5) + 360 + 174 + ch_Back1_0_0_O_B00_Rt1_2(5) - 1), New System.Drawing.Size(B1280, 174)), New Rectangle(New Point(0, 0), New Size(B1280, 174)), GraphicsUnit.Pixel)
 					
 				End If
 			End If
 		End If
+		End Using
 	End Sub
 	
 	Private Sub DisplayBack1_0_0_O_B04(ByVal CanvasWork As Bitmap)
-		Dim G As System.Drawing.Graphics
+		Using G As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
 		Dim c As Integer
 		
 		If m_Back_No = 1 Then
@@ -221,57 +193,39 @@ Partial Public Class Form1
 				For c = 0 To 5
 					
 					If c = 0 Then
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c), ch_Back1_0_0_O_B00_Py(c) + 172 + 43 + 43 + 73), New System.Drawing.Size(B1280, 62)), New Rectangle(New Point(0, 331), New Size(B1280, 62)), GraphicsUnit.Pixel)
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c) + B1280, ch_Back1_0_0_O_B00_Py(c) + 172 + 43 + 43 + 73), New System.Drawing.Size(B1280, 62)), New Rectangle(New Point(0, 331), New Size(B1280, 62)), GraphicsUnit.Pixel)
 					End If
 					
 					If c = 1 Then
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c), ch_Back1_0_0_O_B00_Py(c) + 172 + 43 + 43), New System.Drawing.Size(B1280, 73)), New Rectangle(New Point(0, 258), New Size(B1280, 73)), GraphicsUnit.Pixel)
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c) + B1280, ch_Back1_0_0_O_B00_Py(c) + 172 + 43 + 43), New System.Drawing.Size(B1280, 73)), New Rectangle(New Point(0, 258), New Size(B1280, 73)), GraphicsUnit.Pixel)
 						
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c), ch_Back1_0_0_O_B00_Py(c) + 172 + 43 + 43 + 73 + 58), New System.Drawing.Size(B1280, 73)), New Rectangle(New Point(0, 389), New Size(B1280, 73)), GraphicsUnit.Pixel)
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c) + B1280, ch_Back1_0_0_O_B00_Py(c) + 172 + 43 + 43 + 73 + 58), New System.Drawing.Size(B1280, 73)), New Rectangle(New Point(0, 389), New Size(B1280, 73)), GraphicsUnit.Pixel)
 					End If
 					
 					If c = 2 Then
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c), ch_Back1_0_0_O_B00_Py(c) + 172 + 43), New System.Drawing.Size(B1280, 45)), New Rectangle(New Point(0, 215), New Size(B1280, 45)), GraphicsUnit.Pixel)
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c) + B1280, ch_Back1_0_0_O_B00_Py(c) + 172 + 43), New System.Drawing.Size(B1280, 45)), New Rectangle(New Point(0, 215), New Size(B1280, 45)), GraphicsUnit.Pixel)
 						
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c), ch_Back1_0_0_O_B00_Py(c) + 172 + 43 + 43 + 376 - 43 - 43 - 43 - 43), New System.Drawing.Size(B1280, 44)), New Rectangle(New Point(0, 462), New Size(B1280, 44)), GraphicsUnit.Pixel)
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c) + B1280, ch_Back1_0_0_O_B00_Py(c) + 172 + 43 + 43 + 376 - 43 - 43 - 43 - 43), New System.Drawing.Size(B1280, 44)), New Rectangle(New Point(0, 462), New Size(B1280, 44)), GraphicsUnit.Pixel)
 					End If
 					
 					If c = 3 Then
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c), ch_Back1_0_0_O_B00_Py(c) + 172), New System.Drawing.Size(B1280, 43)), New Rectangle(New Point(0, 172), New Size(B1280, 43)), GraphicsUnit.Pixel)
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c) + B1280, ch_Back1_0_0_O_B00_Py(c) + 172), New System.Drawing.Size(B1280, 43)), New Rectangle(New Point(0, 172), New Size(B1280, 43)), GraphicsUnit.Pixel)
 						
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c), ch_Back1_0_0_O_B00_Py(c) + 376 + 172 - 42), New System.Drawing.Size(B1280, 42)), New Rectangle(New Point(0, 506), New Size(B1280, 42)), GraphicsUnit.Pixel)
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c) + B1280, ch_Back1_0_0_O_B00_Py(c) + 376 + 172 - 42), New System.Drawing.Size(B1280, 42)), New Rectangle(New Point(0, 506), New Size(B1280, 42)), GraphicsUnit.Pixel)
 					End If
 					
 					If c = 4 Then
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c), ch_Back1_0_0_O_B00_Py(c)), New System.Drawing.Size(B1280, 175)), New Rectangle(New Point(0, 0), New Size(B1280, 175)), GraphicsUnit.Pixel)
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c) + B1280, ch_Back1_0_0_O_B00_Py(c)), New System.Drawing.Size(B1280, 175)), New Rectangle(New Point(0, 0), New Size(B1280, 175)), GraphicsUnit.Pixel)
 						
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c), ch_Back1_0_0_O_B00_Py(c) + 377 + 171), New System.Drawing.Size(B1280, 174)), New Rectangle(New Point(0, 548), New Size(B1280, 174)), GraphicsUnit.Pixel)
-						G = System.Drawing.Graphics.FromImage(CanvasWork)
 						G.DrawImage(PicBack1_1.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(c) + B1280, ch_Back1_0_0_O_B00_Py(c) + 377 + 171), New System.Drawing.Size(B1280, 174)), New Rectangle(New Point(0, 548), New Size(B1280, 174)), GraphicsUnit.Pixel)
 					End If
 					
@@ -280,6 +234,7 @@ Partial Public Class Form1
 				
 			End If
 		End If
+		End Using
 	End Sub
 	
 	
