@@ -134,7 +134,7 @@ Partial Public Class Form1
 				End If
 				
 				' Runs even outside the time window, so a Px set elsewhere is still wrapped.
-				If ch_Back1_0_0_O_B00_Px(5) <= -1280 Then
+				If ch_Back1_0_0_O_B00_Px(5) <= -B1280 Then
 					ch_Back1_0_0_O_B00_Px(5) = 0
 				End If
 				
@@ -286,7 +286,7 @@ Partial Public Class Form1
 					' Resets to 0 and drops any overshoot past -1280. That keeps Px within -1280 <
 					' Px <= 0 as long as a single step is under 1280, which the twin tiles rely on
 					' to cover the view.
-					If ch_Back1_0_0_O_B00_Px(c) <= -1280 Then
+					If ch_Back1_0_0_O_B00_Px(c) <= -B1280 Then
 						ch_Back1_0_0_O_B00_Px(c) = 0
 					End If
 					

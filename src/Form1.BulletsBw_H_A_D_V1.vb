@@ -98,7 +98,7 @@ Partial Public Class Form1
                     ' A bullet leaving -60..1340 in x or -600..1320 in y is parked at (3830, 355)
                     ' with zero speed, and its slot is freed for Put.
                     If ch_Teki1_1_Bw_D_V1_Val2_0_0_x(ia, ie1) <= (0 - 60) Or ch_Teki1_1_Bw_D_V1_Val2_0_0_x(ia, ie1) >= (800 + 540) Or _
-                       ch_Teki1_1_Bw_D_V1_Val2_0_0_y(ia, ie1) <= (0 - 600) Or ch_Teki1_1_Bw_D_V1_Val2_0_0_y(ia, ie1) >= (600 + 720) Then
+                       ch_Teki1_1_Bw_D_V1_Val2_0_0_y(ia, ie1) <= (0 - 600) Or ch_Teki1_1_Bw_D_V1_Val2_0_0_y(ia, ie1) >= (600 + B720) Then
                         ch_Teki1_1_Bw_D_V1_Val2_0_0_x(ia, ie1) = 3830
                         ch_Teki1_1_Bw_D_V1_Val2_0_0_y(ia, ie1) = 355
                         ch_Teki1_1_Bw_D_V1_Val2_0_0_dx(ia, ie1) = 0
@@ -273,7 +273,7 @@ Partial Public Class Form1
                     ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_x(ia, ie1) += ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_dx(ia, ie1) * Math.Cos(ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_dr(ia, ie1))
                     ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_y(ia, ie1) += ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_dy(ia, ie1) * Math.Sin(ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_dr(ia, ie1))
                     If ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_x(ia, ie1) <= (0 - 60) Or ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_x(ia, ie1) >= (800 + 540) Or _
-                       ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_y(ia, ie1) <= (0 - 600) Or ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_y(ia, ie1) >= (600 + 720) Then
+                       ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_y(ia, ie1) <= (0 - 600) Or ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_y(ia, ie1) >= (600 + B720) Then
                         ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_x(ia, ie1) = 3830
                         ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_y(ia, ie1) = 355
                         ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_dx(ia, ie1) = 0

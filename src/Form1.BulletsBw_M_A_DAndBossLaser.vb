@@ -73,7 +73,7 @@ Partial Public Class Form1
                         ' Outside -60 to 1340 horizontally or -600 to 1320 vertically, the robot
                         ' is parked off-screen with zero speed and is no longer moved, drawn or
                         ' checked.
-                        If ch_Teki1_1_Bw_M_A_D_V1_Val0_0_0_x(i, j) <= -60 * 1 Or ch_Teki1_1_Bw_M_A_D_V1_Val0_0_0_x(i, j) >= 1280 * 1 + 60 * 1 Or ch_Teki1_1_Bw_M_A_D_V1_Val0_0_0_y(i, j) <= -600 * 1 Or ch_Teki1_1_Bw_M_A_D_V1_Val0_0_0_y(i, j) >= 1200 * 1 + 120 * 1 Then
+                        If ch_Teki1_1_Bw_M_A_D_V1_Val0_0_0_x(i, j) <= -60 * 1 Or ch_Teki1_1_Bw_M_A_D_V1_Val0_0_0_x(i, j) >= B1280 * 1 + 60 * 1 Or ch_Teki1_1_Bw_M_A_D_V1_Val0_0_0_y(i, j) <= -600 * 1 Or ch_Teki1_1_Bw_M_A_D_V1_Val0_0_0_y(i, j) >= 1200 * 1 + 120 * 1 Then
                             ch_Teki1_1_Bw_M_A_D_V1_Val0_0_0_x(i, j) = 3830
                             ch_Teki1_1_Bw_M_A_D_V1_Val0_0_0_y(i, j) = 355
                             ch_Teki1_1_Bw_M_A_D_V1_Val0_0_0_dx(i, j) = 0

@@ -200,7 +200,7 @@ Partial Public Class Form1
                 End If
                 ' Any overshoot past -1280 is dropped, not carried over. A Px of -1285 restarts at
                 ' 0, not at -5.
-                If ch_Back1_0_0_O_B00_Px(0) <= -1280 Then
+                If ch_Back1_0_0_O_B00_Px(0) <= -B1280 Then
                     ch_Back1_0_0_O_B00_Px(0) = 0
                 End If
             End If
@@ -248,7 +248,7 @@ Partial Public Class Form1
                     ch_Back1_0_0_O_B00_Py(5) = ch_Back1_0_0_O_B00_Dy(5)
                 End If
                 ' This uses the same -1280 wrap as slot 0, with overshoot discarded.
-                If ch_Back1_0_0_O_B00_Px(5) <= -1280 Then
+                If ch_Back1_0_0_O_B00_Px(5) <= -B1280 Then
                     ch_Back1_0_0_O_B00_Px(5) = 0
                 End If
             End If
@@ -324,7 +324,7 @@ Partial Public Class Form1
                     End If
                     ' Each layer wraps on its own. Faster slots reach -1280 sooner, so the layers
                     ' drift out of step with each other.
-                    If ch_Back1_0_0_O_B00_Px(i) <= -1280 Then
+                    If ch_Back1_0_0_O_B00_Px(i) <= -B1280 Then
                         ch_Back1_0_0_O_B00_Px(i) = 0
                     End If
                 Next
