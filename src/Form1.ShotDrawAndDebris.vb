@@ -30,7 +30,7 @@ Partial Public Class Form1
                         ' Dr is in radians and RotateAt wants degrees, e.g. Dr = 1.5708 gives 90.
                         ' The pivot is the shot's (Px, Py), which is also the centre of every
                         ' sprite rectangle below, so the sprite spins in place.
-                        MyTransform.RotateAt(CSng(ch_Jiki1_1_Shot1_1_Dr(c_counter) * 180 / 3.141592653589793), New Point(CInt(ch_Jiki1_1_Shot1_1_Px(c_counter)), CInt(ch_Jiki1_1_Shot1_1_Py(c_counter))))
+                        MyTransform.RotateAt(CSng(ch_Jiki1_1_Shot1_1_Dr(c_counter) * 180 / Math.PI), New Point(ch_Jiki1_1_Shot1_1_Px(c_counter), ch_Jiki1_1_Shot1_1_Py(c_counter)))
                         Dim g As Graphics = Graphics.FromImage(CanvasWork)
                         g.Transform = MyTransform
                         ' Sprites are drawn only for backgrounds 0 and 1. The hit test after this
