@@ -11,11 +11,11 @@ Partial Public Class Form1
 	''' DisplayBack1_0_0_O_B04, with a layer 5 taken from PicBack1_2 added.
 	''' </summary>
 	Private Sub DisplayBack1_0_0_O_B02(ByVal CanvasWork As Bitmap)
-		Using G As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
 		Dim c As Integer
 		
 		If m_Back_No = 1 Then
 			If m_Haikei_No = 2 Then
+				Using G As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
 				
 				' Every band lands at the same y as its source y in the image, plus Py. Layer c
 				' shifts that band sideways only. Bands are mirrored top and bottom, and c = 0
@@ -76,9 +76,9 @@ Partial Public Class Form1
 					
 				Next 
 				
+				End Using
 			End If
 		End If
-		End Using
 	End Sub
 	
 	
@@ -145,13 +145,13 @@ Partial Public Class Form1
 	
 	
 	Private Sub DisplayBack1_0_0_O_B03(ByVal CanvasWork As Bitmap)
-		Using G As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
 		
 		If m_Back_No = 1 Then
 			If m_Haikei_No = 3 Or m_Haikei_No = 4 Then
 				' Layer 5 appears only inside the same time window that moves it. Before time 201
 				' and after 20000 it is not drawn at all.
 				If m_GameTime >= 1 + 200 And m_GameTime <= 20000 Then
+					Using G As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
 					
 					' The four bands split around y = 360 (plus Py). Rt1_2 pushes the upper pair
 					' up and the lower pair down. With Rt1_2 = 0 the upper pair ends at 359 and
@@ -174,18 +174,18 @@ Partial Public Class Form1
 					G.DrawImage(PicBack1_2.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(5), ch_Back1_0_0_O_B00_Py(5) + 360 + 174 + ch_Back1_0_0_O_B00_Rt1_2(5) - 1), New System.Drawing.Size(B1280, 174)), New Rectangle(New Point(0, 0), New Size(B1280, 174)), GraphicsUnit.Pixel)
 					G.DrawImage(PicBack1_2.Image, New Rectangle(New Point(ch_Back1_0_0_O_B00_Px(5) + B1280, ch_Back1_0_0_O_B00_Py(5) + 360 + 174 + ch_Back1_0_0_O_B00_Rt1_2(5) - 1), New System.Drawing.Size(B1280, 174)), New Rectangle(New Point(0, 0), New Size(B1280, 174)), GraphicsUnit.Pixel)
 					
+					End Using
 				End If
 			End If
 		End If
-		End Using
 	End Sub
 	
 	Private Sub DisplayBack1_0_0_O_B04(ByVal CanvasWork As Bitmap)
-		Using G As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
 		Dim c As Integer
 		
 		If m_Back_No = 1 Then
 			If m_Haikei_No = 4 Then
+				Using G As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
 				
 				' Higher layers are drawn later, so small overlaps such as 172..175 and 258..260
 				' show the outer, faster layer. The loop reaches 5 but has no branch for it here,
@@ -232,9 +232,9 @@ Partial Public Class Form1
 					
 				Next 
 				
+				End Using
 			End If
 		End If
-		End Using
 	End Sub
 	
 	

@@ -204,10 +204,10 @@ Partial Public Class Form1
     ''' negative values or counts above 50000 show nothing.
     ''' </summary>
     Private Sub DrawJikiSuu1_1_1(ByVal CanvasWork As Bitmap, ByVal Suu600 As Integer)
-        Using gCanvas As Graphics = Graphics.FromImage(CanvasWork)
         If m_Back_No = 1 Then
             If m_GameTime >= 201 Then
                 If m_Jiki_Suu_Gage_On = 1 Then
+                    Using gCanvas As Graphics = Graphics.FromImage(CanvasWork)
 
                     If m_Jiki_Suu >= 7 And m_Jiki_Suu <= 50000 Then
                         Draw_Ptn_JikiSuu1_1_1(CanvasWork, Suu600)
@@ -288,17 +288,17 @@ Partial Public Class Form1
 
                     End If
 
+                    End Using
                 End If 'If m_Jiki_Suu_Gage_On = 1 Then
             End If 'If m_GameTime >= 201 Then
         End If 'If m_Back_No = 1 Then
-        End Using
     End Sub
 
     Private Sub DisplayScore1_1_1(ByVal CanvasWork As Bitmap)
-        Using gCanvas As Graphics = Graphics.FromImage(CanvasWork)
         If m_Back_No = 1 Then
             If m_GameTime >= 201 Then
                 If m_Score_On = 1 Then
+                    Using gCanvas As Graphics = Graphics.FromImage(CanvasWork)
 
                     Dim MyFont1 As System.Drawing.Font = New Font("Geneva", 6, FontStyle.Bold)
                     Dim Brs1 As System.Drawing.SolidBrush = New SolidBrush(Color.Yellow)
@@ -312,10 +312,10 @@ Partial Public Class Form1
                     gCanvas.DrawString("1P HISCORE : " + Str$(m_HiScore), MyFont1, Brs2, Psn2)
                     MyFont1.Dispose() : Brs1.Dispose() : Brs2.Dispose()
 
+                    End Using
                 End If
             End If
         End If
-        End Using
     End Sub
     ''' <summary>
     ''' Plays the title sequence on negative m_GameTime. A black fill covers -1601 to -500. Over it,

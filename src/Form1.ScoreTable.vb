@@ -23,7 +23,6 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub DisplayScoreRanking1_1_1(ByVal CanvasWork As Bitmap, ByVal StartTime As Integer, ByVal EndTime As Integer,
             ByVal Color_Y As Color)
-        Using gCanvas As Graphics = Graphics.FromImage(CanvasWork)
         ' These points are only assigned inside the draw block below.
         Dim drawPoint1 As New Point()
         Dim drawPoint2 As New Point()
@@ -57,6 +56,7 @@ Partial Public Class Form1
         Dim drawPoint30 As New Point()
         If m_Back_No >= 1 And m_Back_No <= 7 Then
             If m_GameTime >= StartTime And m_GameTime <= EndTime Then
+                Using gCanvas As Graphics = Graphics.FromImage(CanvasWork)
                 ' The title banner runs from edge + 300 to edge + 800, so it ends where the third
                 ' column begins. Source and destination are the same size, so nothing is scaled
                 ' and only the top-left 500x50 of the image is used.
@@ -242,9 +242,9 @@ Partial Public Class Form1
                         New Rectangle(New Point(1389 - 6 * (m_GameTime - StartTime) + 800 + 400, 60), New Size(270, 600)),
                         New Rectangle(New Point(0, 0), New Size(270, 600)), GraphicsUnit.Pixel)
                 End If
+                End Using
             End If
         End If
-        End Using
     End Sub
 
     ''' <summary>
@@ -252,9 +252,9 @@ Partial Public Class Form1
     ''' m_Kz_Staff_Roll_On is exactly 1. The same ImageCg1 is used for every entry.
     ''' </summary>
     Private Sub Draw_Kz_Stf1_0(ByVal CanvasWork As Bitmap, ByVal ImageCg1 As Image)
-        Using gCanvas As Graphics = Graphics.FromImage(CanvasWork)
         Dim Loop1 As Integer
         If m_Kz_Staff_Roll_On = 1 Then
+            Using gCanvas As Graphics = Graphics.FromImage(CanvasWork)
             For Loop1 = 0 To 12
                 ' Entry Loop1 shakes while its own top, ch_StaffRoll1_1_Py + 160 * Loop1, lies in
                 ' 160..320. Both ends are inclusive, so two entries can shake at once: with Py =
@@ -278,8 +278,8 @@ Partial Public Class Form1
                 End If
             Next
 
+            End Using
         End If
-        End Using
     End Sub
 
     ''' <summary>

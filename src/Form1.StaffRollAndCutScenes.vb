@@ -273,10 +273,10 @@ Partial Public Class Form1
     ''' more.
     ''' </summary>
     Private Sub DisplayGameOver1_1_1(CanvasWork As System.Drawing.Bitmap)
-        Using gCanvas As Graphics = Graphics.FromImage(CanvasWork)
         If ch_Jiki1_1_Active >= 2 Then
             ch_GameOver_Scnt = ch_GameOver_Scnt + 1
             If ch_GameOver_Scnt >= 1 And ch_GameOver_Scnt <= 40 Then
+                Using gCanvas As Graphics = Graphics.FromImage(CanvasWork)
                 Dim drawFont As New Font("Geneva", 32, FontStyle.Bold)
                 Dim drawBrush As New SolidBrush(Color.Yellow)
                 ' The text shakes by -9..+9 pixels per axis during counts 1..40, before the image
@@ -284,6 +284,7 @@ Partial Public Class Form1
                 Dim drawPoint As New Point(530 + Rnd.Next(10) - Rnd.Next(10), 300 + Rnd.Next(10) - Rnd.Next(10))
                 gCanvas.DrawString("GAME OVER", drawFont, drawBrush, drawPoint)
                 drawFont.Dispose() : drawBrush.Dispose()
+                End Using
             End If
             If m_Jiki_No = 1 Then
                 DisplayGameOverCG_Ptn1_1_1(CanvasWork, PicTx1_GameOver00.Image)
@@ -300,7 +301,6 @@ Partial Public Class Form1
         End If
 
 
-        End Using
     End Sub
 
 
